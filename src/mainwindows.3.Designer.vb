@@ -1,0 +1,53 @@
+Partial Class mainwindows
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents 冻结ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 镜像ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip_C As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 黑屏ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 冻结ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 镜像ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip_D As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 黑屏ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 冻结ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 镜像ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 连接ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Button14 As System.Windows.Forms.Button
+    Friend WithEvents KeyPad As System.Windows.Forms.Panel
+    Friend WithEvents SDI_USB As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 切换为USBToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 预设10 As System.Windows.Forms.RadioButton
+    Friend WithEvents 预设3 As System.Windows.Forms.RadioButton
+    Friend WithEvents 预设5 As System.Windows.Forms.RadioButton
+    Friend WithEvents 预设8 As System.Windows.Forms.RadioButton
+    Friend WithEvents 预设7 As System.Windows.Forms.RadioButton
+    Friend WithEvents 保存 As System.Windows.Forms.Button
+    Friend WithEvents 预设6 As System.Windows.Forms.RadioButton
+    Friend WithEvents 擦除 As System.Windows.Forms.Button
+    Friend WithEvents 预设2 As System.Windows.Forms.RadioButton
+    Friend WithEvents 调取 As System.Windows.Forms.Button
+    Friend WithEvents 预设4 As System.Windows.Forms.RadioButton
+    Friend WithEvents 预设1 As System.Windows.Forms.RadioButton
+    Friend WithEvents TextBox10 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox8 As System.Windows.Forms.TextBox
+    Friend WithEvents 预设9 As System.Windows.Forms.RadioButton
+    Friend WithEvents TextBox7 As System.Windows.Forms.TextBox
+    Friend WithEvents 改变信号源 As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox5 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox9 As System.Windows.Forms.TextBox
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents PictureBox10 As System.Windows.Forms.PictureBox
+    Friend WithEvents Button19 As System.Windows.Forms.Button
+    Friend WithEvents Button18 As System.Windows.Forms.Button
+    Friend WithEvents Button17 As System.Windows.Forms.Button
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox9 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,305 @@
+Imports System.Net.Sockets
+Imports System.Threading
+Partial Public Class mainwindows
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Selects input source 6 with command 2; the next two handlers do the same for sources 7 and
+    ''' 4.
+    ''' </summary>
+    Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
+        If Change_input_OLD_state <> 9 Then
+            Change_input_Source = 6
+            senddata(3) = 0
+            senddata(4) = Change_input_Source
+            senddata(5) = 0
+            senddata(6) = 0
+            Sendcommand(8, 2)
+        Else
+            Dim messagevb As String
+            messagevb = GetINI(Language, "BLACK模式，请按BLACK键退出BLACK模式", "N/A", ".\default.ini")
+            MsgBox(messagevb)
+        End If
+    End Sub
+
+    Private Sub Button5_Click_1(sender As Object, e As EventArgs) Handles Button5.Click
+        If Change_input_OLD_state <> 9 Then
+            Change_input_Source = 7
+            senddata(3) = 0
+            senddata(4) = Change_input_Source
+            senddata(5) = 0
+            senddata(6) = 0
+            Sendcommand(8, 2)
+        Else
+            Dim messagevb As String
+            messagevb = GetINI(Language, "BLACK模式，请按BLACK键退出BLACK模式", "N/A", ".\default.ini")
+            MsgBox(messagevb)
+        End If
+    End Sub
+
+    Private Sub Button13_Click_1(sender As Object, e As EventArgs) Handles Button13.Click
+        If Change_input_OLD_state <> 9 Then
+            Change_input_Source = 4
+            senddata(3) = 0
+            senddata(4) = Change_input_Source
+            senddata(5) = 0
+            senddata(6) = 0
+            Sendcommand(8, 2)
+        Else
+            Dim messagevb As String
+            messagevb = GetINI(Language, "BLACK模式，请按BLACK键退出BLACK模式", "N/A", ".\default.ini")
+            MsgBox(messagevb)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Output channels 0 to 3 are sent with command 1 and the channel number in byte 3.
+    ''' </summary>
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
+        Change_output_Channel = 0
+        senddata(3) = Change_output_Channel
+        senddata(4) = 0
+        senddata(5) = 0
+        senddata(6) = 0
+        Sendcommand(8, 1)
+    End Sub
+
+
+    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
+        Change_output_Channel = 1
+        senddata(3) = Change_output_Channel
+        senddata(4) = 0
+        senddata(5) = 0
+        senddata(6) = 0
+        Sendcommand(8, 1)
+    End Sub
+
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
+        Change_output_Channel = 2
+        senddata(3) = Change_output_Channel
+        senddata(4) = 0
+        senddata(5) = 0
+        senddata(6) = 0
+        Sendcommand(8, 1)
+    End Sub
+
+    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
+        Change_output_Channel = 3
+        senddata(3) = Change_output_Channel
+        senddata(4) = 0
+        senddata(5) = 0
+        senddata(6) = 0
+        Sendcommand(8, 1)
+    End Sub
+
+    Private Sub 连接ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 连接ToolStripMenuItem.Click
+        Connect.Show()
+    End Sub
+
+    Private Sub Button14_Click_1(sender As Object, e As EventArgs) Handles Button14.Click
+        LayerLayout.Show()
+    End Sub
+
+    ''' <summary>
+    ''' RenameSrc_Flag is set before Show so RenameBox opens with the source index already chosen;
+    ''' Label5 to Label16 map to 0 to 11.
+    ''' </summary>
+    Private Sub Label5_Click(sender As Object, e As EventArgs) Handles Label5.Click
+        RenameSrc_Flag = 0
+        RenameBox.Show()
+    End Sub
+
+    Private Sub Label6_Click(sender As Object, e As EventArgs) Handles Label6.Click
+        RenameSrc_Flag = 1
+        RenameBox.Show()
+    End Sub
+
+    Private Sub Label7_Click(sender As Object, e As EventArgs) Handles Label7.Click
+        RenameSrc_Flag = 2
+        RenameBox.Show()
+
+    End Sub
+
+    Private Sub Label8_Click(sender As Object, e As EventArgs) Handles Label8.Click
+        RenameSrc_Flag = 3
+        RenameBox.Show()
+    End Sub
+
+    Private Sub Label9_Click(sender As Object, e As EventArgs) Handles Label9.Click
+        RenameSrc_Flag = 4
+        RenameBox.Show()
+    End Sub
+
+    Private Sub Label10_Click(sender As Object, e As EventArgs) Handles Label10.Click
+        RenameSrc_Flag = 5
+        RenameBox.Show()
+
+    End Sub
+
+    Private Sub Label11_Click(sender As Object, e As EventArgs) Handles Label11.Click
+        RenameSrc_Flag = 6
+        RenameBox.Show()
+    End Sub
+
+    Private Sub Label12_Click(sender As Object, e As EventArgs) Handles Label12.Click
+        RenameSrc_Flag = 7
+        RenameBox.Show()
+    End Sub
+
+    Private Sub Label13_Click(sender As Object, e As EventArgs) Handles Label13.Click
+        RenameSrc_Flag = 8
+        RenameBox.Show()
+    End Sub
+
+    Private Sub Label14_Click(sender As Object, e As EventArgs) Handles Label14.Click
+        RenameSrc_Flag = 9
+        RenameBox.Show()
+    End Sub
+
+    Private Sub Label15_Click(sender As Object, e As EventArgs) Handles Label15.Click
+        RenameSrc_Flag = 10
+        RenameBox.Show()
+    End Sub
+
+    Private Sub Label16_Click(sender As Object, e As EventArgs) Handles Label16.Click
+        RenameSrc_Flag = 11
+        RenameBox.Show()
+    End Sub
+
+    Private Sub Label19_Click(sender As Object, e As EventArgs) Handles Label19.Click
+        ' Collapses the keypad, mostly above the form, and recenters it. Example: form width 1200
+        ' gives Left 600 - 200 = 400.
+        KeyPad.Top = -180
+        KeyPad.Width = 400
+        KeyPad.Left = Width / 2 - (KeyPad.Width) / 2
+        Label19.Visible = False
+        Label18.Visible = True
+    End Sub
+
+    Private Sub Label18_Click(sender As Object, e As EventArgs) Handles Label18.Click
+        KeyPad.Top = 0
+        KeyPad.Width = 1108
+        KeyPad.Left = Width / 2 - (KeyPad.Width) / 2
+        Label18.Visible = False
+        Label19.Visible = True
+    End Sub
+
+    Private Sub 切换为USBToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 切换为USBToolStripMenuItem.Click
+        If SDI_USB_SW = False Then
+            SDI_USB_SW = True
+            PictureBox9.Visible = True
+            切换为USBToolStripMenuItem.Text = GetINI(Language, "切换为SDI", "SDI", ".\default.ini")
+            Button3.Text = "USB"
+            ' The chosen mode is kept in default.ini as 1 for USB and 0 for SDI.
+            WriteINI("Remarks", "SDI_USB_SW", 1, ".\default.ini")
+        Else
+            SDI_USB_SW = False
+            PictureBox9.Visible = False
+            切换为USBToolStripMenuItem.Text = GetINI(Language, "切换为USB", "SDI", ".\default.ini")
+            Button3.Text = "SDI"
+            WriteINI("Remarks", "SDI_USB_SW", 0, ".\default.ini")
+        End If
+    End Sub
+    ''' <summary>
+    ''' Frame: byte 0 length, byte 1 &amp;HAB, byte 2 command, then the payload, then a checksum
+    ''' that makes all bytes sum to 0 mod 256. Nothing is sent when length is 4 or less or the
+    ''' socket is not connected.
+    ''' </summary>
+    Public Sub TCP_Send(length As Byte, Command As Byte)
+        'length是数据帧长度
+        Dim senddata As Byte()
+
+        If ClientSocket.Connected = True AndAlso length > 4 Then
+            ReDim senddata(0 To length - 1)
+            Dim i As Integer
+            Dim sum As Integer
+
+            Try
+                senddata(0) = length
+                senddata(1) = &HAB
+                senddata(2) = Command
+
+                For i = 0 To length - 2
+                    ' Payload indexes 3 to length-2 come from the field, which must hold at least
+                    ' length-1 elements; with length 8 that is indexes 3 to 6.
+                    If i > 2 Then
+                        senddata(i) = Me.senddata(i)
+                    End If
+                    sum += Int(senddata(i))
+                Next
+                sum = sum Mod 256
+                ' A sum of 0 needs checksum 0, since 256 would not fit in a Byte. Example: bytes
+                ' summing to 499 leave 243, so the checksum is 13 and the total of 512 is 0 mod
+                ' 256.
+                If sum = 0 Then
+                    senddata(length - 1) = 0
+                Else
+                    senddata(length - 1) = 256 - sum
+                End If
+                ClientSocket.Send(senddata)
+            Catch ex As Exception
+                ' Only error number 5 posts a notice.
+                If Err.Number = 5 Then
+                    MsgBoard_Notice(GetINI(Language, "设备连接错误，请检查通信！", "N/A", ".\default.ini"))
+                End If
+            End Try
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Loops until the socket disconnects; each read sets ReadBack_En and Recdata_correct for other
+    ''' code to pick up. On Error Resume Next carries on past any failing statement.
+    ''' </summary>
+    Public Sub TCP_Receive()
+Receive_Again:
+
+        On Error Resume Next
+        If ClientSocket.Connected Then
+            If ClientSocket.Available > 0 Then
+                ClientSocket.Receive(data_buf)
+                Dim str As String = BitConverter.ToString(data_buf)
+                ReadBack_En = True
+                Recdata_correct = True
+                GoTo Receive_Again
+            End If
+            GoTo Receive_Again
+        Else
+            ' Ends this loop when it is running on ReceiveThread.
+            ReceiveThread.Abort()
+        End If
+    End Sub
+    Public Sub MsgBoard_Notice(text As String)
+        Msg_Num += 1
+        Msgboard.Text = Msgboard.Text & Msg_Num & "." & text & vbCrLf
+        ' Past 100 the board is cleared, including the notice just added, and numbering restarts
+        ' at 1.
+        If Msg_Num > 100 Then
+            Msg_Num = 0
+            Msgboard.Clear()
+        End If
+    End Sub
+
+    Private Sub PictureBox10_Click(sender As Object, e As EventArgs) Handles PictureBox10.Click
+        ReadBack_Info()
+        LayersReload()
+    End Sub
+
+    Private Sub Button18_Click(sender As Object, e As EventArgs) Handles Button18.Click
+        senddata(3) = Change_output_Channel
+        senddata(4) = 0
+        senddata(5) = 0
+        senddata(6) = 0
+        ' Sends command &HC for the current output channel, then reloads the layers.
+        Sendcommand(8, &HC)
+        LayersReload()
+    End Sub
+
+    Private Sub Button19_Click(sender As Object, e As EventArgs) Handles Button19.Click
+        senddata(3) = Change_output_Channel
+        senddata(4) = 0
+        senddata(5) = 0
+        senddata(6) = 0
+        Sendcommand(8, 6)
+    End Sub
+End Class
