@@ -243,7 +243,7 @@ Public Class PipLayerForm
         ' ticks every 300 ms, so the send follows the last change by up to that long.
         If Me.AutoSize_SendCommand = True And mainwindows.Change_ONOFF_state_D = True Then
             Me.AutoSize_SendCommand = False
-            mainwindows.Sleep(50)
+            Sleep(50)
             mainwindows.Change_output_Channel = &H3
 
             mainwindows.senddata(3) = mainwindows.Change_output_Channel

@@ -34,6 +34,7 @@ Partial Public Class mainwindows
 
     Private Sub mainwindows_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
+        Language = GetINI("Lang", "Language", "English", ".\default.ini")
         PresetNum_ReadBack = &HFF
         PresetSuccess_Flag = True '预置成功
         Timer_ReadBack_Active.Enabled = True
@@ -112,7 +113,6 @@ Partial Public Class mainwindows
         Auto_ReadBack = GetINI("Comsetting", "Auto_ReadBack", "1", ".\default.ini")
         ReadBack_Info()
 
-        Language = GetINI("Lang", "Language", "English", ".\default.ini")
         Language_Switch(Language)
 
         Screen_TabLoad()
@@ -149,17 +149,17 @@ Partial Public Class mainwindows
             切换为USBToolStripMenuItem.Text = GetINI(Language, "切换为SDI", "SDI", ".\default.ini")
             Button3.Text = "USB"
             OutputWindow.SDIToolStripMenuItem2.Text = "USB"
-            B.SDIToolStripMenuItem2.Text = "USB"
-            C.SDIToolStripMenuItem2.Text = "USB"
-            D.SDIToolStripMenuItem2.Text = "USB"
+            LayerPreviewForm.SDIToolStripMenuItem2.Text = "USB"
+            OverlayLayerForm.SDIToolStripMenuItem2.Text = "USB"
+            PipLayerForm.SDIToolStripMenuItem2.Text = "USB"
         Else
             PictureBox9.Visible = False
             切换为USBToolStripMenuItem.Text = GetINI(Language, "切换为USB", "SDI", ".\default.ini")
             Button3.Text = "SDI"
             OutputWindow.SDIToolStripMenuItem2.Text = "SDI"
-            B.SDIToolStripMenuItem2.Text = "SDI"
-            C.SDIToolStripMenuItem2.Text = "SDI"
-            D.SDIToolStripMenuItem2.Text = "SDI"
+            LayerPreviewForm.SDIToolStripMenuItem2.Text = "SDI"
+            OverlayLayerForm.SDIToolStripMenuItem2.Text = "SDI"
+            PipLayerForm.SDIToolStripMenuItem2.Text = "SDI"
         End If
 
         Connect.TCP_Serial_SW = GetINI("Comsetting", "TCP_Serial_SW", "0", ".\default.ini")
@@ -311,6 +311,17 @@ Partial Public Class mainwindows
 
         ' The same command is also passed to TCP_Send, whichever link is open.
         TCP_Send(length, Command)
+    End Sub
+
+    ''' <summary>
+    ''' Asks the device for its status frame (command &amp;HA, no payload).
+    ''' </summary>
+    Public Sub ReadBack_Info()
+        senddata(3) = 0
+        senddata(4) = 0
+        senddata(5) = 0
+        senddata(6) = 0
+        Sendcommand(8, &HA)
     End Sub
 
     Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_ReadBack.Tick

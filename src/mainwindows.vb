@@ -239,22 +239,4 @@ Partial Public Class mainwindows
     Public Auto_ReadBack As Boolean
     Public SDI_USB_SW As Boolean
     Dim ActiveChannel As Byte
-
-    ''' <summary>
-    ''' This blocks whichever thread calls it. Called from a timer tick or a menu handler, it
-    ''' freezes the whole window for that many milliseconds.
-    ''' </summary>
-    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
-    ''' <summary>
-    ''' The A alias with Declare marshals strings as ANSI, so names written here pass through the
-    ''' system code page. Characters outside that page do not survive the round trip. A file name
-    ''' without a path resolves to the Windows directory rather than the program folder.
-    ''' </summary>
-    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
-    ''' <summary>
-    ''' lpReturnedString must be pre-filled with at least nSize characters, because the API writes
-    ''' into that buffer in place. The return value is the number of characters copied, not counting
-    ''' the terminator, and only that many leading characters are valid.
-    ''' </summary>
-    Public Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
 End Class
