@@ -28,7 +28,7 @@ Module Kernel32
         Dim lines As List(Of String) = ReadIni(lpFileName)
         Dim index As Integer = FindKey(lines, lpApplicationName, lpKeyName)
         If index >= 0 Then
-            lines(index) = lpKeyName & "=" & lpString
+            lines(index) = lines(index).Substring(0, lines(index).IndexOf("="c) + 1) & lpString
         Else
             index = FindSection(lines, lpApplicationName)
             If index < 0 Then

@@ -1,0 +1,86 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports SpliceProcessorContorller.My
+
+Public Class ConnectTests
+    Private Const Ini As String = ".\default.ini"
+
+    <Fact>
+    Public Sub Link_switch_enables_the_chosen_link_and_saves_it()
+        Dim connect As Connect = MyProject.Forms.Connect
+        connect.RadioButton1.Checked = True
+        Assert.True(connect.TCP_Serial_SW)
+        Assert.True(connect.ComboBox1.Enabled)
+        Assert.False(connect.TextBox11.Enabled)
+        Assert.Equal("1", Main.GetINI("Comsetting", "TCP_Serial_SW", "", Ini))
+
+        connect.RadioButton3.Checked = True
+        Assert.False(connect.TCP_Serial_SW)
+        Assert.False(connect.ComboBox1.Enabled)
+        Assert.True(connect.TextBox11.Enabled)
+        Assert.Equal("0", Main.GetINI("Comsetting", "TCP_Serial_SW", "", Ini))
+    End Sub
+
+    <Fact>
+    Public Sub Network_link_carries_the_frames_of_the_window()
+        Dim connect As Connect = MyProject.Forms.Connect
+        Dim peer As Socket = ConnectLoopback()
+        Try
+            Assert.Equal(100, connect.ProgressBar1.Value)
+            Assert.Equal(connect.TextBox1.Text, Main.GetINI("Comsetting", "IP_Port", "", Ini))
+
+            Main.Change_input_OLD_state = 0
+            Click(Main.Button13)
+            Assert.Equal(New Byte() {8, &HAB, 2, 0, 4, 0, 0, &H47}, ReadFrame(peer))
+
+            Main.Fist_loade_B = False
+            Click(connect.ReadBack)
+            Assert.Equal(New Byte() {8, &HAB, &HA, 0, 0, 0, 0, &H43}, ReadFrame(peer))
+            Assert.True(Main.Fist_loade_B)
+
+            Click(connect.打开端口)
+            Assert.False(Main.ClientSocket.Connected)
+            Assert.Equal(0, connect.ProgressBar1.Value)
+        Finally
+            CloseLink(peer)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Refused_connection_posts_a_notice()
+        Dim listener As New TcpListener(IPAddress.Loopback, 0)
+        listener.Start()
+        Dim port As Integer = CType(listener.LocalEndpoint, IPEndPoint).Port
+        listener.Stop()
+        Dim connect As Connect = MyProject.Forms.Connect
+        connect.TextBox11.Text = "127.0.0.1"
+        connect.TextBox1.Text = port.ToString()
+        Main.Msgboard.Clear()
+
+        connect.Socket_Connect()
+
+        Assert.Equal(0, connect.ProgressBar1.Value)
+        Assert.Contains(Main.GetINI(Main.Language, "设备连接错误，请检查通信！", "N/A", Ini), Main.Msgboard.Text)
+    End Sub
+
+    <Fact>
+    Public Sub WiFi_name_and_password_are_sent_and_an_empty_name_is_refused()
+        Dim connect As Connect = MyProject.Forms.Connect
+        Dim peer As Socket = ConnectLoopback()
+        Try
+            connect.TextBox2.Text = ""
+            Main.Msgboard.Clear()
+            Click(connect.Button1)
+            Assert.Contains(Main.GetINI(Main.Language, "WIFI名称不能为空", "N/A", Ini), Main.Msgboard.Text)
+
+            connect.TextBox2.Text = "net"
+            connect.TextBox3.Text = "pw"
+            Click(connect.Button1)
+            Dim frame As Byte() = ReadFrame(peer)
+            Assert.Equal(New Byte() {10, &HAB, &H11, AscW("n"c), AscW("e"c), AscW("t"c), 0, AscW("p"c), AscW("w"c)}, frame.Take(9).ToArray())
+            Assert.Equal(0, frame.Sum(Function(b) CInt(b)) Mod 256)
+        Finally
+            CloseLink(peer)
+        End Try
+    End Sub
+End Class
