@@ -302,4 +302,104 @@ Receive_Again:
         senddata(6) = 0
         Sendcommand(8, 6)
     End Sub
+
+    ''' <summary>
+    ''' The window-thread side of the receivers: applies a status frame (longer than 20 bytes) to
+    ''' the state fields, repaints, and places each layer that is on and asked for (Fist_loade_X)
+    ''' once the canvas ratios are known. Any frame clears ReadBack_En.
+    ''' </summary>
+    Private Sub Timer_ReadBack_Active_Tick(sender As Object, e As EventArgs) Handles Timer_ReadBack_Active.Tick
+        If Not ReadBack_En Then Exit Sub
+        If Recdata_correct AndAlso data_buf(0) > 20 Then
+            Brightness = data_buf(2)
+            Splice_mode = data_buf(3)
+            LayerIndex = data_buf(4)
+            Change_output_Channel = data_buf(4)
+            Change_input_Source = data_buf(5)
+            CH1_Src = data_buf(6)
+            CH2_Src = data_buf(7)
+            CH3_Src = data_buf(8)
+            CH4_Src = data_buf(9)
+            Change_input_OLD_state = data_buf(10)
+            Change_Preset1_state = data_buf(11)
+            Change_Preset2_state = data_buf(12)
+            Change_Preset3_state = data_buf(13)
+            Change_Preset4_state = data_buf(14)
+            Change_Preset5_state = data_buf(15)
+            Change_Preset6_state = data_buf(16)
+            Change_Preset7_state = data_buf(17)
+            Change_Preset8_state = data_buf(18)
+            Change_Preset9_state = data_buf(19)
+            Change_Preset10_state = data_buf(20)
+            OutputResolution = data_buf(21)
+            Change_Black_state = data_buf(22)
+            Change_Callsource_state = data_buf(23)
+            PresetNum_ReadBack = data_buf(24)
+            ' Wall outputs 1-4 from byte 57, eight bytes each: Hstart, Width, Vstart, Height.
+            splice_1_TRUE_Hstart = data_buf(57) * 256 + data_buf(58)
+            splice_1_TRUEwidth = data_buf(59) * 256 + data_buf(60)
+            splice_1_TRUE_Vstart = data_buf(61) * 256 + data_buf(62)
+            splice_1_TRUEheight = data_buf(63) * 256 + data_buf(64)
+            splice_2_TRUE_Hstart = data_buf(65) * 256 + data_buf(66)
+            splice_2_TRUEwidth = data_buf(67) * 256 + data_buf(68)
+            splice_2_TRUE_Vstart = data_buf(69) * 256 + data_buf(70)
+            splice_2_TRUEheight = data_buf(71) * 256 + data_buf(72)
+            splice_3_TRUE_Hstart = data_buf(73) * 256 + data_buf(74)
+            splice_3_TRUEwidth = data_buf(75) * 256 + data_buf(76)
+            splice_3_TRUE_Vstart = data_buf(77) * 256 + data_buf(78)
+            splice_3_TRUEheight = data_buf(79) * 256 + data_buf(80)
+            splice_4_TRUE_Hstart = data_buf(81) * 256 + data_buf(82)
+            splice_4_TRUEwidth = data_buf(83) * 256 + data_buf(84)
+            splice_4_TRUE_Vstart = data_buf(85) * 256 + data_buf(86)
+            splice_4_TRUEheight = data_buf(87) * 256 + data_buf(88)
+            splice_all_TRUE_Htotal = Math.Max(Math.Max(splice_1_TRUE_Hstart + splice_1_TRUEwidth, splice_2_TRUE_Hstart + splice_2_TRUEwidth),
+                                              Math.Max(splice_3_TRUE_Hstart + splice_3_TRUEwidth, splice_4_TRUE_Hstart + splice_4_TRUEwidth))
+            splice_all_TRUE_Vtotal = Math.Max(Math.Max(splice_1_TRUE_Vstart + splice_1_TRUEheight, splice_2_TRUE_Vstart + splice_2_TRUEheight),
+                                              Math.Max(splice_3_TRUE_Vstart + splice_3_TRUEheight, splice_4_TRUE_Vstart + splice_4_TRUEheight))
+            Change_ONOFF_state_A = data_buf(89) <> 0
+            Change_ONOFF_state_B = data_buf(90) <> 0
+            Change_ONOFF_state_C = data_buf(91) <> 0
+            Change_ONOFF_state_D = data_buf(92) <> 0
+
+            Change_KeyLED_State()
+            Panel5.SendToBack()
+            If MainWindow_WidthRatio > 0 AndAlso MainWindow_HeightRatio > 0 Then
+                If Change_ONOFF_state_A AndAlso Fist_loade_A Then
+                    Load_LayerWindows("A")
+                    Fist_loade_A = False
+                End If
+                If Change_ONOFF_state_B AndAlso Fist_loade_B Then
+                    Load_LayerWindows("B")
+                    Fist_loade_B = False
+                End If
+                If Change_ONOFF_state_C AndAlso Fist_loade_C Then
+                    Load_LayerWindows("C")
+                    Fist_loade_C = False
+                End If
+                If Change_ONOFF_state_D AndAlso Fist_loade_D Then
+                    Load_LayerWindows("D")
+                    Fist_loade_D = False
+                End If
+            End If
+        End If
+        ReadBack_En = False
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the canvas Panel1 at the wall's aspect inside 图层设置, and the ratios at wall pixels
+    ''' per canvas pixel, once a status frame has told the wall's size.
+    ''' </summary>
+    Private Sub Timer_Pull_Tick(sender As Object, e As EventArgs) Handles Timer_Pull.Tick
+        If splice_all_TRUE_Htotal > 0 AndAlso splice_all_TRUE_Vtotal > 0 Then
+            Dim scale As Double = Math.Min(图层设置.Width / splice_all_TRUE_Htotal, 图层设置.Height / splice_all_TRUE_Vtotal)
+            Panel1.Width = CInt(splice_all_TRUE_Htotal * scale)
+            Panel1.Height = CInt(splice_all_TRUE_Vtotal * scale)
+            MainWindow_WidthRatio = splice_all_TRUE_Htotal / Panel1.Width
+            MainWindow_HeightRatio = splice_all_TRUE_Vtotal / Panel1.Height
+            ' Panels 2-4 fill the rest of the drawing area: right of, below and beside the canvas.
+            Panel2.SetBounds(Panel1.Width, 0, 图层设置.Width - Panel1.Width, Panel1.Height)
+            Panel3.SetBounds(0, Panel1.Height, Panel1.Width, 图层设置.Height - Panel1.Height)
+            Panel4.SetBounds(Panel1.Width, Panel1.Height, 图层设置.Width - Panel1.Width, 图层设置.Height - Panel1.Height)
+        End If
+    End Sub
 End Class
