@@ -29,6 +29,8 @@ Partial Public Class mainwindows
         ' Shutdown on a socket that is not connected throws, so it is guarded.
         If ClientSocket.Connected Then
             ClientSocket.Shutdown(Net.Sockets.SocketShutdown.Both)
+            ' Closing ends TCP_Receive, whose loop runs while the socket is connected.
+            ClientSocket.Close()
         End If
     End Sub
 

@@ -3,7 +3,12 @@ Imports System.Net.Sockets
 Imports SpliceProcessorContorller.My
 
 Public Class ConnectTests
+    Implements IDisposable
     Private Const Ini As String = ".\default.ini"
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Main.ClientSocket.Connected Then Click(MyProject.Forms.Connect.打开端口)
+    End Sub
 
     <Fact>
     Public Sub Link_switch_enables_the_chosen_link_and_saves_it()
@@ -42,7 +47,7 @@ Public Class ConnectTests
             Assert.False(Main.ClientSocket.Connected)
             Assert.Equal(0, connect.ProgressBar1.Value)
         Finally
-            CloseLink(peer)
+            peer.Close()
         End Try
     End Sub
 
@@ -80,7 +85,7 @@ Public Class ConnectTests
             Assert.Equal(New Byte() {10, &HAB, &H11, AscW("n"c), AscW("e"c), AscW("t"c), 0, AscW("p"c), AscW("w"c)}, frame.Take(9).ToArray())
             Assert.Equal(0, frame.Sum(Function(b) CInt(b)) Mod 256)
         Finally
-            CloseLink(peer)
+            peer.Close()
         End Try
     End Sub
 End Class

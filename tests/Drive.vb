@@ -26,27 +26,93 @@ Friend Module Drive
     End Sub
 
     ''' <summary>
-    ''' Opens a loopback listener, points the Connect form at it and opens the network link.
+    ''' Points the Connect form at a loopback port and opens the network link, closing one left
+    ''' open by an earlier test. The periodic poll stays off, so only the test's frames go out.
+    ''' </summary>
+    Friend Sub OpenLink(ByVal port As Integer)
+        Dim connect As Connect = MyProject.Forms.Connect
+        connect.RadioButton3.Checked = True
+        connect.TextBox11.Text = "127.0.0.1"
+        connect.TextBox1.Text = port.ToString()
+        Main.Auto_ReadBack = False
+        If Main.ClientSocket.Connected Then Click(connect.打开端口)
+        Click(connect.打开端口)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the link to a loopback listener and returns the listener's end.
     ''' </summary>
     Friend Function ConnectLoopback() As Socket
         Dim listener As New TcpListener(IPAddress.Loopback, 0)
         listener.Start()
-        Dim connect As Connect = MyProject.Forms.Connect
-        connect.RadioButton3.Checked = True
-        connect.TextBox11.Text = "127.0.0.1"
-        connect.TextBox1.Text = CType(listener.LocalEndpoint, IPEndPoint).Port.ToString()
-        Main.Auto_ReadBack = False
-        Click(connect.打开端口)
+        OpenLink(CType(listener.LocalEndpoint, IPEndPoint).Port)
         Dim peer As Socket = listener.AcceptSocket()
         listener.Stop()
         peer.ReceiveTimeout = 3000
         Return peer
     End Function
 
-    Friend Sub CloseLink(ByVal peer As Socket)
-        If Main.ClientSocket.Connected Then Click(MyProject.Forms.Connect.打开端口)
-        peer.Close()
+    ''' <summary>
+    ''' Starts a device stand-in, opens the link to it and reads its state into the window until
+    ''' the layer windows stand where the box says.
+    ''' </summary>
+    Friend Function ConnectBox() As DeviceStandIn.Box
+        Dim listener As New TcpListener(IPAddress.Loopback, 0)
+        listener.Start()
+        Dim box As New DeviceStandIn.Box()
+        Dim serve As New Threading.Thread(Sub() box.Serve(listener))
+        serve.IsBackground = True
+        serve.Start()
+        OpenLink(CType(listener.LocalEndpoint, IPEndPoint).Port)
+        Main.LayersReload()
+        ReadBack()
+        ReadBack()
+        Return box
+    End Function
+
+    ''' <summary>
+    ''' Asks for the status frame, waits for it and lets the window apply it, as its timers do.
+    ''' The answer also shows that the box has taken every frame sent before.
+    ''' </summary>
+    Friend Sub ReadBack()
+        Threading.Thread.Sleep(100)
+        Main.ReadBack_En = False
+        Main.ReadBack_Info()
+        Dim deadline As Date = Now.AddSeconds(3)
+        Do Until (Main.ReadBack_En AndAlso Main.data_buf(0) = 94) OrElse Now > deadline
+            Threading.Thread.Sleep(10)
+        Loop
+        Raise(Main.Timer_ReadBack_Active, "OnTick")
+        Raise(Main.Timer_Pull, "OnTick")
     End Sub
+
+    ''' <summary>
+    ''' Runs an action that opens a modal message box, answers the box and returns its text.
+    ''' </summary>
+    Friend Function Answer(ByVal result As DialogResult, ByVal action As Action) As String
+        Dim text As String = Nothing
+        Dim watcher As New Threading.Thread(
+            Sub()
+                Dim deadline As Date = Now.AddSeconds(5)
+                Do While text Is Nothing AndAlso Now < deadline
+                    Threading.Thread.Sleep(50)
+                    Try
+                        For Each f As Form In Application.OpenForms
+                            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                                text = CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f))
+                                f.Invoke(Sub() f.DialogResult = result)
+                                Exit For
+                            End If
+                        Next
+                    Catch ex As InvalidOperationException
+                    End Try
+                Loop
+            End Sub)
+        watcher.Start()
+        action()
+        watcher.Join()
+        Return text
+    End Function
 
     ''' <summary>
     ''' Reads one frame: its first byte is its length.
