@@ -6,15 +6,7 @@ Imports SpliceProcessorContorller.My
 ''' The jobs of the window end to end over TCP against the device stand-in.
 ''' </summary>
 Public Class BoxTests
-    Implements IDisposable
-    Private Const Ini As String = ".\default.ini"
-
-    ''' <summary>
-    ''' Closes the link, which ends the program's receiving thread.
-    ''' </summary>
-    Public Sub Dispose() Implements IDisposable.Dispose
-        If Main.ClientSocket.Connected Then Click(MyProject.Forms.Connect.打开端口)
-    End Sub
+    Inherits LinkTests
 
     Private Shared Function Word(ByVal state As Byte(), ByVal i As Integer) As Integer
         Return state(i) * 256 + state(i + 1)

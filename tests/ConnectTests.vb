@@ -3,12 +3,7 @@ Imports System.Net.Sockets
 Imports SpliceProcessorContorller.My
 
 Public Class ConnectTests
-    Implements IDisposable
-    Private Const Ini As String = ".\default.ini"
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        If Main.ClientSocket.Connected Then Click(MyProject.Forms.Connect.打开端口)
-    End Sub
+    Inherits LinkTests
 
     <Fact>
     Public Sub Link_switch_enables_the_chosen_link_and_saves_it()

@@ -129,3 +129,15 @@ Friend Module Drive
         Return frame
     End Function
 End Module
+
+''' <summary>
+''' Tests that open the link close it afterwards, which ends the program's receiving thread.
+''' </summary>
+Public MustInherit Class LinkTests
+    Implements IDisposable
+    Protected Const Ini As String = ".\default.ini"
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Main.ClientSocket.Connected Then Click(MyProject.Forms.Connect.打开端口)
+    End Sub
+End Class
