@@ -402,4 +402,261 @@ Receive_Again:
             Panel4.SetBounds(Panel1.Width, Panel1.Height, 图层设置.Width - Panel1.Width, 图层设置.Height - Panel1.Height)
         End If
     End Sub
+
+    ''' <summary>
+    ''' BLACK toggles black on the selected layer, as the layer windows' BLACK item does.
+    ''' </summary>
+    Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
+        If Change_Black_state = 1 Then
+            Change_Black_state = 0
+        Else
+            Change_Black_state = 1
+        End If
+        senddata(3) = Change_output_Channel
+        senddata(4) = 1
+        senddata(5) = 0
+        senddata(6) = 0
+        Sendcommand(8, 3)
+        Change_KeyLED_State()
+    End Sub
+
+    ''' <summary>
+    ''' FREEZE toggles the freeze of layer A, the state Button17 shows.
+    ''' </summary>
+    Private Sub Button17_Click(sender As Object, e As EventArgs) Handles Button17.Click
+        Change_Freeze_state_A = Change_Freeze_state_A Xor 1
+        senddata(3) = 0
+        senddata(4) = 0
+        senddata(5) = 0
+        senddata(6) = 0
+        Sendcommand(8, 3)
+        Change_KeyLED_State()
+    End Sub
+
+    ''' <summary>
+    ''' The keypad buttons' menus: black, freeze and mirror of layer A, B, C or D (the item's index).
+    ''' </summary>
+    Private Sub 黑屏ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 黑屏ToolStripMenuItem.Click, 黑屏ToolStripMenuItem1.Click, 黑屏ToolStripMenuItem2.Click, 黑屏ToolStripMenuItem3.Click
+        senddata(3) = Array.IndexOf({黑屏ToolStripMenuItem, 黑屏ToolStripMenuItem1, 黑屏ToolStripMenuItem2, 黑屏ToolStripMenuItem3}, sender)
+        senddata(4) = 1
+        senddata(5) = 0
+        senddata(6) = 0
+        Sendcommand(8, 3)
+    End Sub
+
+    Private Sub 冻结ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 冻结ToolStripMenuItem.Click, 冻结ToolStripMenuItem1.Click, 冻结ToolStripMenuItem2.Click, 冻结ToolStripMenuItem3.Click
+        Dim layer As Integer = Array.IndexOf({冻结ToolStripMenuItem, 冻结ToolStripMenuItem1, 冻结ToolStripMenuItem2, 冻结ToolStripMenuItem3}, sender)
+        Select Case layer
+            Case 0
+                Change_Freeze_state_A = Change_Freeze_state_A Xor 1
+            Case 1
+                Change_Freeze_state_B = Change_Freeze_state_B Xor 1
+            Case 2
+                Change_Freeze_state_C = Change_Freeze_state_C Xor 1
+            Case 3
+                Change_Freeze_state_D = Change_Freeze_state_D Xor 1
+        End Select
+        senddata(3) = layer
+        senddata(4) = 0
+        senddata(5) = 0
+        senddata(6) = 0
+        Sendcommand(8, 3)
+        Change_KeyLED_State()
+    End Sub
+
+    ''' <summary>
+    ''' Mirror on sends rotate/flip 4 (horizontal), mirror off 1 (restore).
+    ''' </summary>
+    Private Sub 镜像ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 镜像ToolStripMenuItem.Click, 镜像ToolStripMenuItem1.Click, 镜像ToolStripMenuItem2.Click, 镜像ToolStripMenuItem3.Click
+        Dim layer As Integer = Array.IndexOf({镜像ToolStripMenuItem, 镜像ToolStripMenuItem1, 镜像ToolStripMenuItem2, 镜像ToolStripMenuItem3}, sender)
+        Dim mirror As Boolean
+        Select Case layer
+            Case 0
+                Change_Mirror_state_A = Not Change_Mirror_state_A
+                mirror = Change_Mirror_state_A
+            Case 1
+                Change_Mirror_state_B = Not Change_Mirror_state_B
+                mirror = Change_Mirror_state_B
+            Case 2
+                Change_Mirror_state_C = Not Change_Mirror_state_C
+                mirror = Change_Mirror_state_C
+            Case 3
+                Change_Mirror_state_D = Not Change_Mirror_state_D
+                mirror = Change_Mirror_state_D
+        End Select
+        senddata(3) = layer
+        senddata(4) = If(mirror, 4, 1)
+        senddata(5) = 0
+        senddata(6) = 0
+        Sendcommand(8, 6)
+    End Sub
+
+    ''' <summary>
+    ''' Toggles whether a recall also switches the sources.
+    ''' </summary>
+    Private Sub 改变信号源_Click(sender As Object, e As EventArgs) Handles 改变信号源.Click
+        senddata(3) = 0
+        senddata(4) = 0
+        senddata(5) = 0
+        senddata(6) = 0
+        Sendcommand(8, 11)
+    End Sub
+
+    ''' <summary>
+    ''' Erases the selected preset once the user confirms; No sends nothing.
+    ''' </summary>
+    Private Sub 擦除_Click(sender As Object, e As EventArgs) Handles 擦除.Click, 清除ToolStripMenuItem.Click
+        If MsgBox(GetINI(Language, "确定要擦除吗？", "N/A", ".\default.ini"), MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2) <> MsgBoxResult.Yes Then Exit Sub
+        senddata(3) = 0
+        senddata(4) = 2
+        senddata(5) = Selected_Preset_Channel
+        senddata(6) = 0
+        Sendcommand(8, 0)
+        Select Case Selected_Preset_Channel
+            Case 0
+                Change_Preset1_state = 0
+            Case 1
+                Change_Preset2_state = 0
+            Case 2
+                Change_Preset3_state = 0
+            Case 3
+                Change_Preset4_state = 0
+            Case 4
+                Change_Preset5_state = 0
+            Case 5
+                Change_Preset6_state = 0
+            Case 6
+                Change_Preset7_state = 0
+            Case 7
+                Change_Preset8_state = 0
+            Case 8
+                Change_Preset9_state = 0
+            Case 9
+                Change_Preset10_state = 0
+        End Select
+        Change_KeyLED_State()
+    End Sub
+
+    ''' <summary>
+    ''' 3.5 s after the last pick the preset buttons are unchecked and repainted.
+    ''' </summary>
+    Private Sub Timer_select_clear_Tick(sender As Object, e As EventArgs) Handles Timer_select_clear.Tick
+        Timer_select_clear.Stop()
+        For Each preset As RadioButton In {预设1, 预设2, 预设3, 预设4, 预设5, 预设6, 预设7, 预设8, 预设9, 预设10}
+            preset.Checked = False
+        Next
+        Change_KeyLED_State()
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the newest notice in view.
+    ''' </summary>
+    Private Sub Msgboard_TextChanged(sender As Object, e As EventArgs) Handles Msgboard.TextChanged
+        Msgboard.SelectionStart = Msgboard.TextLength
+        Msgboard.ScrollToCaret()
+    End Sub
+
+    Private Sub 设置_Click(sender As Object, e As EventArgs) Handles 设置.Click
+        Settings.Show()
+    End Sub
+
+    Private Sub 拼接向导_Click(sender As Object, e As EventArgs) Handles 拼接向导.Click
+        RES_Set.Show()
+    End Sub
+
+    Private Sub 加锁_Click(sender As Object, e As EventArgs) Handles 加锁.Click
+        senddata(3) = 0
+        senddata(4) = 0
+        senddata(5) = 0
+        senddata(6) = 0
+        Sendcommand(8, &HD)
+        MsgBoard_Notice(GetINI(Language, "按键锁已切换", "N/A", ".\default.ini"))
+    End Sub
+
+    ''' <summary>
+    ''' Resets the machine to its factory state once the user confirms, then reloads the layers.
+    ''' </summary>
+    Private Sub 复位_Click(sender As Object, e As EventArgs) Handles 复位.Click
+        If MsgBox(GetINI(Language, "确定要复位吗？", "N/A", ".\default.ini"), MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2) <> MsgBoxResult.Yes Then Exit Sub
+        senddata(3) = 0
+        senddata(4) = 0
+        senddata(5) = 0
+        senddata(6) = 0
+        Sendcommand(8, &HE)
+        LayersReload()
+    End Sub
+
+    Private Sub 关于软件_Click(sender As Object, e As EventArgs) Handles 关于软件.Click
+        MsgBox(My.Application.Info.ProductName & " " & My.Application.Info.Version.ToString(), MsgBoxStyle.Information)
+    End Sub
+
+    ''' <summary>
+    ''' Drawing on the canvas: a left-button drag over Panel1 to Panel5 (in Panel1 coordinates)
+    ''' opens the selected layer's window in the rectangle, clamped to Panel1, and has it send its
+    ''' geometry as a drag does. A click without a drag does nothing.
+    ''' </summary>
+    Private Sub Panel1_MouseDown(sender As Object, e As MouseEventArgs) Handles Panel1.MouseDown, Panel2.MouseDown, Panel3.MouseDown, Panel4.MouseDown, Panel5.MouseDown
+        If e.Button <> MouseButtons.Left Then Exit Sub
+        old_point = ToCanvas(sender, e)
+        RectangleStart_X = old_point.X
+        RectangleStart_Y = old_point.Y
+        point3 = old_point
+        DrawRectangle_EN = 1
+    End Sub
+
+    Private Sub Panel1_MouseMove(sender As Object, e As MouseEventArgs) Handles Panel1.MouseMove, Panel2.MouseMove, Panel3.MouseMove, Panel4.MouseMove, Panel5.MouseMove
+        If DrawRectangle_EN = 0 Then Exit Sub
+        point2 = ToCanvas(sender, e)
+        ' The rubber band is drawn reversibly: drawing the last frame again erases it.
+        ControlPaint.DrawReversibleFrame(Panel1.RectangleToScreen(Band(old_point, point3)), Color.White, FrameStyle.Dashed)
+        ControlPaint.DrawReversibleFrame(Panel1.RectangleToScreen(Band(old_point, point2)), Color.White, FrameStyle.Dashed)
+        point3 = point2
+    End Sub
+
+    Private Sub Panel1_MouseUp(sender As Object, e As MouseEventArgs) Handles Panel1.MouseUp, Panel2.MouseUp, Panel3.MouseUp, Panel4.MouseUp, Panel5.MouseUp
+        If DrawRectangle_EN = 0 Then Exit Sub
+        DrawRectangle_EN = 0
+        ControlPaint.DrawReversibleFrame(Panel1.RectangleToScreen(Band(old_point, point3)), Color.White, FrameStyle.Dashed)
+        Dim point As Point = ToCanvas(sender, e)
+        RectangleEnd_X = point.X
+        RectangleEnd_Y = point.Y
+        Dim area As Rectangle = Rectangle.Intersect(Band(old_point, point), New Rectangle(Point.Empty, Panel1.Size))
+        If area.Width = 0 OrElse area.Height = 0 Then Exit Sub
+        Dim window As Form = Nothing
+        Select Case Change_output_Channel
+            Case 0
+                OutputWindow.AutoSize_SendCommand = True
+                Fist_loade_A = True
+                window = OutputWindow
+            Case 1
+                LayerPreviewForm.AutoSize_SendCommand = True
+                Fist_loade_B = True
+                window = LayerPreviewForm
+            Case 2
+                OverlayLayerForm.AutoSize_SendCommand = True
+                Fist_loade_C = True
+                window = OverlayLayerForm
+            Case 3
+                PipLayerForm.AutoSize_SendCommand = True
+                Fist_loade_D = True
+                window = PipLayerForm
+            Case Else
+                Exit Sub
+        End Select
+        area.Offset(Panel1.Location)
+        window.Bounds = area
+        window.TopLevel = False
+        图层设置.Controls.Add(window)
+        window.Show()
+        window.BringToFront()
+    End Sub
+
+    Private Function ToCanvas(sender As Object, e As MouseEventArgs) As Point
+        Dim panel As Control = CType(sender, Control)
+        Return New Point(e.X + panel.Left - Panel1.Left, e.Y + panel.Top - Panel1.Top)
+    End Function
+
+    Private Shared Function Band(a As Point, b As Point) As Rectangle
+        Return Rectangle.FromLTRB(Math.Min(a.X, b.X), Math.Min(a.Y, b.Y), Math.Max(a.X, b.X), Math.Max(a.Y, b.Y))
+    End Function
 End Class

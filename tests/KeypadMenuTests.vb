@@ -1,0 +1,143 @@
+Imports System.Drawing
+Imports SpliceProcessorContorller.My
+
+''' <summary>
+''' The main window's own buttons, menus, timers and canvas, against the device stand-in.
+''' </summary>
+Public Class KeypadMenuTests
+    Inherits LinkTests
+
+    Private Shared Function Text(ByVal key As String) As String
+        Return Main.GetINI(Main.Language, key, "N/A", Ini)
+    End Function
+
+    <Fact>
+    Public Sub BLACK_and_FREEZE_toggle_and_light_their_buttons()
+        Dim box As DeviceStandIn.Box = ConnectBox()
+        Main.Change_Black_state = 0
+        Main.Change_Freeze_state_A = 0
+        Click(Main.Button16)
+        Click(Main.Button17)
+        Assert.Equal(Color.Coral, Main.Button16.BackColor)
+        Assert.Equal(Color.Coral, Main.Button17.BackColor)
+        ReadBack()
+        Assert.Equal({1, 1}, {box.Black(0), box.Freeze(0)}.Select(Function(b) CInt(b)))
+        Click(Main.Button17)
+        ReadBack()
+        Assert.Equal(0, CInt(box.Freeze(0)))
+        Assert.Equal(0, CInt(Main.Change_Freeze_state_A))
+    End Sub
+
+    <Fact>
+    Public Sub The_keypad_menus_black_freeze_and_mirror_their_layer()
+        Dim box As DeviceStandIn.Box = ConnectBox()
+        Main.Change_Freeze_state_D = 0
+        Main.Change_Mirror_state_B = False
+        Click(Main.黑屏ToolStripMenuItem2)
+        Click(Main.冻结ToolStripMenuItem3)
+        Click(Main.镜像ToolStripMenuItem1)
+        ReadBack()
+        Assert.Equal({1, 1, 4}, {box.Black(2), box.Freeze(3), box.Rotation(1)}.Select(Function(b) CInt(b)))
+        Assert.Equal(1, CInt(Main.Change_Freeze_state_D))
+        Click(Main.镜像ToolStripMenuItem1)
+        ReadBack()
+        Assert.Equal(1, CInt(box.Rotation(1)))
+        Assert.False(Main.Change_Mirror_state_B)
+    End Sub
+
+    <Fact>
+    Public Sub The_change_sources_box_toggles_the_recall_mode()
+        Dim box As DeviceStandIn.Box = ConnectBox()
+        Click(Main.改变信号源)
+        ReadBack()
+        Assert.Equal(1, CInt(box.State(23)))
+        Assert.True(Main.改变信号源.Checked)
+    End Sub
+
+    <Fact>
+    Public Sub Erase_asks_first_and_only_Yes_erases()
+        Dim box As DeviceStandIn.Box = ConnectBox()
+        Main.预设3.Checked = True
+        Click(Main.保存)
+        ReadBack()
+        Assert.Equal(Text("确定要擦除吗？"), Answer(DialogResult.No, Sub() Click(Main.清除ToolStripMenuItem)))
+        ReadBack()
+        Assert.Equal(1, CInt(box.State(13)))
+        Assert.Equal(1, CInt(Main.Change_Preset3_state))
+
+        Answer(DialogResult.Yes, Sub() Click(Main.擦除))
+        Assert.Equal(0, CInt(Main.Change_Preset3_state))
+        ReadBack()
+        Assert.Equal(0, CInt(box.State(13)))
+    End Sub
+
+    <Fact>
+    Public Sub Reset_asks_first_and_only_Yes_resets()
+        Dim box As DeviceStandIn.Box = ConnectBox()
+        Click(Main.Button2)
+        Assert.Equal(Text("确定要复位吗？"), Answer(DialogResult.No, Sub() Click(Main.复位)))
+        ReadBack()
+        Assert.Equal(3, CInt(box.State(6)))
+
+        Main.Fist_loade_B = False
+        Answer(DialogResult.Yes, Sub() Click(Main.复位))
+        Assert.True(Main.Fist_loade_B)
+        ReadBack()
+        Assert.Equal(4, CInt(box.State(6)))
+    End Sub
+
+    <Fact>
+    Public Sub Key_lock_toggles_with_a_notice()
+        Dim box As DeviceStandIn.Box = ConnectBox()
+        Main.Msgboard.Clear()
+        Click(Main.加锁)
+        ReadBack()
+        Assert.Equal(1, CInt(box.KeyLock))
+        Assert.Contains(Text("按键锁已切换"), Main.Msgboard.Text)
+        Assert.Equal(Main.Msgboard.TextLength, Main.Msgboard.SelectionStart)
+    End Sub
+
+    <Fact>
+    Public Sub The_preset_pick_is_cleared_by_its_timer()
+        Main.预设4.Checked = True
+        Assert.True(Main.Timer_select_clear.Enabled)
+        Raise(Main.Timer_select_clear, "OnTick")
+        Assert.False(Main.预设4.Checked)
+        Assert.NotEqual(Color.SlateGray, Main.预设4.BackColor)
+    End Sub
+
+    <Fact>
+    Public Sub Menus_open_settings_the_wizard_and_the_about_box()
+        Click(Main.设置)
+        Assert.True(MyProject.Forms.Settings.Visible)
+        MyProject.Forms.Settings.Close()
+        Click(Main.拼接向导)
+        Assert.True(MyProject.Forms.RES_Set.Visible)
+        MyProject.Forms.RES_Set.Close()
+        Dim about As String = Answer(DialogResult.OK, Sub() Click(Main.关于软件))
+        Assert.Contains(MyProject.Application.Info.ProductName, about)
+        Assert.Contains(MyProject.Application.Info.Version.ToString(), about)
+    End Sub
+
+    <Fact>
+    Public Sub Drawing_on_the_canvas_opens_the_selected_layer_there()
+        Dim box As DeviceStandIn.Box = ConnectBox()
+        Click(Main.Button8)
+        Dim left As New MouseEventArgs(MouseButtons.Left, 1, 100, 50, 0)
+        Raise(Main.Panel1, "OnMouseDown", left)
+        Raise(Main.Panel1, "OnMouseUp", left)
+        Assert.Equal(0, CInt(box.State(91)))
+
+        Raise(Main.Panel1, "OnMouseDown", left)
+        Raise(Main.Panel1, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 150, 80, 0))
+        Raise(Main.Panel3, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 200, 40, 0))
+        Dim c As OverlayLayerForm = MyProject.Forms.OverlayLayerForm
+        Assert.Equal(New Rectangle(100, 50, 100, Main.Panel1.Height - 50), c.Bounds)
+        Assert.True(c.AutoSize_SendCommand AndAlso Main.Fist_loade_C)
+        ' The window's Load, which turns its layer on, runs only in a shown main window.
+        Main.Change_ONOFF_state_C = True
+        Raise(c.发送延迟定时器, "OnTick")
+        ReadBack()
+        Assert.Equal(CInt(Math.Round(100 * Main.MainWindow_WidthRatio)), box.State(41) * 256 + box.State(42))
+    End Sub
+End Class
