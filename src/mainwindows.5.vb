@@ -605,40 +605,36 @@ Partial Public Class mainwindows
                 OutputWindow.Height = CInt((data_buf(31) * 256 + data_buf(32)) / MainWindow_HeightRatio)
                 ' Position and size are set before Show, so a window opened here first appears at
                 ' the place the device reported.
-                ' The window is made a child of 图层设置 before Show: changing TopLevel inside Load,
-                ' while Show runs, leaves it unmapped under Mono. Added last, it is brought to front.
-                OutputWindow.TopLevel = False
-                图层设置.Controls.Add(OutputWindow)
-                OutputWindow.Show()
-                OutputWindow.BringToFront()
+                ShowLayerWindow(OutputWindow)
             Case "B"
                 LayerPreviewForm.Left = CInt((data_buf(33) * 256 + data_buf(34)) / MainWindow_WidthRatio)
                 LayerPreviewForm.Width = CInt((data_buf(35) * 256 + data_buf(36)) / MainWindow_WidthRatio)
                 LayerPreviewForm.Top = CInt((data_buf(37) * 256 + data_buf(38)) / MainWindow_HeightRatio)
                 LayerPreviewForm.Height = CInt((data_buf(39) * 256 + data_buf(40)) / MainWindow_HeightRatio)
-                LayerPreviewForm.TopLevel = False
-                图层设置.Controls.Add(LayerPreviewForm)
-                LayerPreviewForm.Show()
-                LayerPreviewForm.BringToFront()
+                ShowLayerWindow(LayerPreviewForm)
             Case "C"
                 OverlayLayerForm.Left = CInt((data_buf(41) * 256 + data_buf(42)) / MainWindow_WidthRatio)
                 OverlayLayerForm.Width = CInt((data_buf(43) * 256 + data_buf(44)) / MainWindow_WidthRatio)
                 OverlayLayerForm.Top = CInt((data_buf(45) * 256 + data_buf(46)) / MainWindow_HeightRatio)
                 OverlayLayerForm.Height = CInt((data_buf(47) * 256 + data_buf(48)) / MainWindow_HeightRatio)
-                OverlayLayerForm.TopLevel = False
-                图层设置.Controls.Add(OverlayLayerForm)
-                OverlayLayerForm.Show()
-                OverlayLayerForm.BringToFront()
+                ShowLayerWindow(OverlayLayerForm)
             Case "D"
                 PipLayerForm.Left = CInt((data_buf(49) * 256 + data_buf(50)) / MainWindow_WidthRatio)
                 PipLayerForm.Width = CInt((data_buf(51) * 256 + data_buf(52)) / MainWindow_WidthRatio)
                 PipLayerForm.Top = CInt((data_buf(53) * 256 + data_buf(54)) / MainWindow_HeightRatio)
                 PipLayerForm.Height = CInt((data_buf(55) * 256 + data_buf(56)) / MainWindow_HeightRatio)
-                PipLayerForm.TopLevel = False
-                图层设置.Controls.Add(PipLayerForm)
-                PipLayerForm.Show()
-                PipLayerForm.BringToFront()
+                ShowLayerWindow(PipLayerForm)
         End Select
+    End Sub
+    ''' <summary>
+    ''' Shows a layer window on the canvas, in front. It is made a child of 图层设置 before Show:
+    ''' changing TopLevel inside Load, while Show runs, leaves it unmapped under Mono.
+    ''' </summary>
+    Private Sub ShowLayerWindow(window As Form)
+        window.TopLevel = False
+        图层设置.Controls.Add(window)
+        window.Show()
+        window.BringToFront()
     End Sub
     '切换信号源 XXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXX
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click

@@ -645,10 +645,7 @@ Receive_Again:
         End Select
         area.Offset(Panel1.Location)
         window.Bounds = area
-        window.TopLevel = False
-        图层设置.Controls.Add(window)
-        window.Show()
-        window.BringToFront()
+        ShowLayerWindow(window)
     End Sub
 
     Private Function ToCanvas(sender As Object, e As MouseEventArgs) As Point
