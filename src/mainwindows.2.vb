@@ -40,6 +40,8 @@ Partial Public Class mainwindows
         PresetNum_ReadBack = &HFF
         PresetSuccess_Flag = True '预置成功
         Timer_ReadBack_Active.Enabled = True
+        ' Mono shows the TextBox's own menu instead of 清空 until this is cleared (no-op on .NET).
+        Msgboard.ContextMenu = Nothing
 
         PictureBox10.Image = ImageList1.Images(0)
 

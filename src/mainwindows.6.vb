@@ -305,8 +305,8 @@ Receive_Again:
 
     ''' <summary>
     ''' The window-thread side of the receivers: applies a status frame (longer than 20 bytes) to
-    ''' the state fields, repaints, and places each layer that is on and asked for (Fist_loade_X)
-    ''' once the canvas ratios are known. Any frame clears ReadBack_En.
+    ''' the state fields, repaints, and for each layer asked for (Fist_loade_X) places its window
+    ''' when the layer is on or closes it when it is off. Any frame clears ReadBack_En.
     ''' </summary>
     Private Sub Timer_ReadBack_Active_Tick(sender As Object, e As EventArgs) Handles Timer_ReadBack_Active.Tick
         If Not ReadBack_En Then Exit Sub
@@ -363,21 +363,23 @@ Receive_Again:
 
             Change_KeyLED_State()
             Panel5.SendToBack()
+            ' The windows are placed with this frame's wall, not the one Timer_Pull saw last.
+            Timer_Pull_Tick(Timer_Pull, EventArgs.Empty)
             If MainWindow_WidthRatio > 0 AndAlso MainWindow_HeightRatio > 0 Then
-                If Change_ONOFF_state_A AndAlso Fist_loade_A Then
-                    Load_LayerWindows("A")
+                If Fist_loade_A Then
+                    If Change_ONOFF_state_A Then Load_LayerWindows("A") Else If 图层设置.Controls.Contains(OutputWindow) Then OutputWindow.Close()
                     Fist_loade_A = False
                 End If
-                If Change_ONOFF_state_B AndAlso Fist_loade_B Then
-                    Load_LayerWindows("B")
+                If Fist_loade_B Then
+                    If Change_ONOFF_state_B Then Load_LayerWindows("B") Else If 图层设置.Controls.Contains(LayerPreviewForm) Then LayerPreviewForm.Close()
                     Fist_loade_B = False
                 End If
-                If Change_ONOFF_state_C AndAlso Fist_loade_C Then
-                    Load_LayerWindows("C")
+                If Fist_loade_C Then
+                    If Change_ONOFF_state_C Then Load_LayerWindows("C") Else If 图层设置.Controls.Contains(OverlayLayerForm) Then OverlayLayerForm.Close()
                     Fist_loade_C = False
                 End If
-                If Change_ONOFF_state_D AndAlso Fist_loade_D Then
-                    Load_LayerWindows("D")
+                If Fist_loade_D Then
+                    If Change_ONOFF_state_D Then Load_LayerWindows("D") Else If 图层设置.Controls.Contains(PipLayerForm) Then PipLayerForm.Close()
                     Fist_loade_D = False
                 End If
             End If

@@ -140,4 +140,77 @@ Public Class KeypadMenuTests
         ReadBack()
         Assert.Equal(CInt(Math.Round(100 * Main.MainWindow_WidthRatio)), box.State(41) * 256 + box.State(42))
     End Sub
+
+    <Fact>
+    Public Sub A_remark_label_opens_the_box_named_for_the_button_above_it_and_only_confirm_saves()
+        Dim labels As Label() = {Main.Label5, Main.Label6, Main.Label7, Main.Label8, Main.Label9, Main.Label10, Main.Label11, Main.Label12,
+            Main.Label13, Main.Label14, Main.Label15, Main.Label16}
+        Dim buttons As Button() = {Main.Button12, Main.Button11, Main.Button10, Main.Button5, Main.Button13, Main.Button1, Main.Button2, Main.Button3,
+            Main.Button6, Main.Button7, Main.Button8, Main.Button9}
+        For i As Integer = 0 To 11
+            Click(labels(i))
+            Dim above As Button = buttons.Single(Function(b) b.Left = labels(i).Left)
+            Assert.Equal(above.Text & Text(If(i < 8, "信号源备注", "图层备注")), MyProject.Forms.RenameBox.Label1.Text)
+            Click(MyProject.Forms.RenameBox.Button1)
+        Next
+
+        For Each remark As String In {"Cam7", "Other", ""}
+            Click(Main.Label11)
+            MyProject.Forms.RenameBox.TextBox1.Text = remark
+            Click(If(remark = "Other", MyProject.Forms.RenameBox.Button1, MyProject.Forms.RenameBox.Button2))
+            Assert.Equal("Cam7", Main.Label11.Text)
+            Assert.Equal("Cam7", Main.GetINI("Remarks", "信号源备注7", "", Ini))
+        Next
+        Click(Main.Label16)
+        MyProject.Forms.RenameBox.TextBox1.Text = "Logo"
+        Click(MyProject.Forms.RenameBox.Button2)
+        Assert.Equal("Logo", Main.Label16.Text)
+        Assert.Equal("Logo", Main.GetINI("Remarks", "图层备注4", "", Ini))
+    End Sub
+
+    <Fact>
+    Public Sub The_SDI_USB_switch_recaptions_and_persists_both_ways()
+        Main.Language = "English"
+        Main.SDI_USB_SW = False
+        Click(Main.切换为USBToolStripMenuItem)
+        Assert.Equal({"USB", Text("切换为SDI"), "1"}, {Main.Button3.Text, Main.切换为USBToolStripMenuItem.Text, Main.GetINI("Remarks", "SDI_USB_SW", "", Ini)})
+        Click(Main.切换为USBToolStripMenuItem)
+        Assert.Equal({"SDI", Text("切换为USB"), "0"}, {Main.Button3.Text, Main.切换为USBToolStripMenuItem.Text, Main.GetINI("Remarks", "SDI_USB_SW", "", Ini)})
+    End Sub
+
+    <Fact>
+    Public Sub The_keypad_opens_and_closes_centred()
+        Click(Main.Label18)
+        Assert.Equal({0, 1108}, {Main.KeyPad.Top, Main.KeyPad.Width})
+        Assert.Equal(Main.Width, Main.KeyPad.Left * 2 + Main.KeyPad.Width, 1.0)
+        Click(Main.Label19)
+        Assert.Equal({-180, 400}, {Main.KeyPad.Top, Main.KeyPad.Width})
+        Assert.Equal(Main.Width, Main.KeyPad.Left * 2 + Main.KeyPad.Width, 1.0)
+    End Sub
+
+    <Fact>
+    Public Sub The_view_menu_flips_top_most_and_maximize_with_their_captions()
+        Main.TopMost = False
+        Main.WindowState = FormWindowState.Normal
+        Click(Main.窗口置顶)
+        Click(Main.最大化)
+        Assert.True(Main.TopMost)
+        Assert.Equal(FormWindowState.Maximized, Main.WindowState)
+        Assert.Equal({Text("取消置顶"), Text("还原")}, {Main.窗口置顶.Text, Main.最大化.Text})
+        Click(Main.窗口置顶)
+        Click(Main.最大化)
+        Assert.False(Main.TopMost)
+        Assert.Equal(FormWindowState.Normal, Main.WindowState)
+        Assert.Equal({Text("窗口置顶"), Text("最大化")}, {Main.窗口置顶.Text, Main.最大化.Text})
+    End Sub
+
+    <Fact>
+    Public Sub Clearing_the_message_board_restarts_its_numbering()
+        Main.MsgBoard_Notice("one")
+        Main.MsgBoard_Notice("two")
+        Click(Main.清空ToolStripMenuItem)
+        Assert.Equal("", Main.Msgboard.Text)
+        Main.MsgBoard_Notice("three")
+        Assert.Equal("1.three" & vbCrLf, Main.Msgboard.Text)
+    End Sub
 End Class

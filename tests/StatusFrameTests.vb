@@ -43,10 +43,11 @@ Public Class StatusFrameTests
     End Sub
 
     <Fact>
-    Public Sub A_layer_window_opens_only_while_on_and_asked_for()
+    Public Sub A_layer_window_asked_for_opens_while_on_and_closes_while_off()
         For Each open As Form In Main.图层设置.Controls.OfType(Of Form)().ToList()
             open.Close()
         Next
+        Main.splice_all_TRUE_Htotal = 0
         Dim frame(93) As Byte
         frame(0) = 94
         frame(25) = 0 : frame(26) = 100 : frame(27) = 3 : frame(28) = 32 : frame(29) = 0 : frame(30) = 50 : frame(31) = 1 : frame(32) = 144
@@ -59,11 +60,44 @@ Public Class StatusFrameTests
         Assert.Empty(Main.图层设置.Controls.OfType(Of Form)())
 
         Main.MainWindow_WidthRatio = 2 : Main.MainWindow_HeightRatio = 2
-        Main.Fist_loade_B = True : Main.Fist_loade_C = False
+        Main.Fist_loade_C = False
         Receive(frame)
         Assert.False(Main.Fist_loade_A)
-        Assert.True(Main.Fist_loade_B)
-        Assert.Equal(New Rectangle(50, 25, 400, 200), MyProject.Forms.OutputWindow.Bounds)
+        Dim a As OutputWindow = MyProject.Forms.OutputWindow
+        Assert.Equal(New Rectangle(50, 25, 400, 200), a.Bounds)
         Assert.Equal({"OutputWindow"}, Main.图层设置.Controls.OfType(Of Form)().Select(Function(f) f.Name))
+
+        frame(89) = 0
+        Main.Fist_loade_A = True
+        Receive(frame)
+        Assert.True(a.IsDisposed)
+        Assert.Empty(Main.图层设置.Controls.OfType(Of Form)())
+
+        frame(89) = 1
+        Main.Fist_loade_A = True
+        Receive(frame)
+        Assert.NotSame(a, MyProject.Forms.OutputWindow)
+        Assert.Same(Main.图层设置, MyProject.Forms.OutputWindow.Parent)
+        Assert.Equal(New Rectangle(50, 25, 400, 200), MyProject.Forms.OutputWindow.Bounds)
+    End Sub
+
+    <Fact>
+    Public Sub A_new_wall_places_the_windows_with_its_own_ratios()
+        Main.splice_all_TRUE_Htotal = 3840 : Main.splice_all_TRUE_Vtotal = 2160
+        Raise(Main.Timer_Pull, "OnTick")
+        ' 4X1: four 1920x1080 outputs stacked, layer A over all of them.
+        Dim frame(93) As Byte
+        frame(0) = 94
+        For output As Integer = 0 To 3
+            frame(59 + 8 * output) = 7 : frame(60 + 8 * output) = 128
+            frame(61 + 8 * output) = (output * 1080) \ 256 : frame(62 + 8 * output) = (output * 1080) Mod 256
+            frame(63 + 8 * output) = 4 : frame(64 + 8 * output) = 56
+        Next
+        frame(27) = 7 : frame(28) = 128 : frame(31) = 16 : frame(32) = 224
+        frame(89) = 1
+        Main.Fist_loade_A = True
+        Receive(frame)
+        Assert.Equal(Main.Panel1.Height * 1920 \ 4320, Main.Panel1.Width, 1.0)
+        Assert.Equal(New Rectangle(0, 0, Main.Panel1.Width, Main.Panel1.Height), MyProject.Forms.OutputWindow.Bounds)
     End Sub
 End Class
