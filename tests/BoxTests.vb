@@ -12,10 +12,6 @@ Public Class BoxTests
         Return state(i) * 256 + state(i + 1)
     End Function
 
-    Private Shared Function Text(ByVal key As String) As String
-        Return Main.GetINI(Main.Language, key, "N/A", Ini)
-    End Function
-
     <Fact>
     Public Sub The_window_shows_the_box_state_once_connected()
         ConnectBox()

@@ -60,7 +60,7 @@ Public Class ConnectTests
         connect.Socket_Connect()
 
         Assert.Equal(0, connect.ProgressBar1.Value)
-        Assert.Contains(Main.GetINI(Main.Language, "设备连接错误，请检查通信！", "N/A", Ini), Main.Msgboard.Text)
+        Assert.Contains(Text("设备连接错误，请检查通信！"), Main.Msgboard.Text)
     End Sub
 
     <Fact>
@@ -71,7 +71,7 @@ Public Class ConnectTests
             connect.TextBox2.Text = ""
             Main.Msgboard.Clear()
             Click(connect.Button1)
-            Assert.Contains(Main.GetINI(Main.Language, "WIFI名称不能为空", "N/A", Ini), Main.Msgboard.Text)
+            Assert.Contains(Text("WIFI名称不能为空"), Main.Msgboard.Text)
 
             connect.TextBox2.Text = "net"
             connect.TextBox3.Text = "pw"

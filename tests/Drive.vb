@@ -137,6 +137,13 @@ Public MustInherit Class LinkTests
     Implements IDisposable
     Protected Const Ini As String = ".\default.ini"
 
+    ''' <summary>
+    ''' A caption or notice in the current language, as the window reads it.
+    ''' </summary>
+    Protected Shared Function Text(ByVal key As String) As String
+        Return Main.GetINI(Main.Language, key, "N/A", Ini)
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         If Main.ClientSocket.Connected Then Click(MyProject.Forms.Connect.打开端口)
     End Sub

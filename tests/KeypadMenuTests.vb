@@ -7,10 +7,6 @@ Imports SpliceProcessorContorller.My
 Public Class KeypadMenuTests
     Inherits LinkTests
 
-    Private Shared Function Text(ByVal key As String) As String
-        Return Main.GetINI(Main.Language, key, "N/A", Ini)
-    End Function
-
     <Fact>
     Public Sub BLACK_and_FREEZE_toggle_and_light_their_buttons()
         Dim box As DeviceStandIn.Box = ConnectBox()
