@@ -297,6 +297,11 @@ Partial Public Class mainwindows
         ' frame in between.
         Timer_ReadBack.Stop()
 
+        ' The reply parser starts again from data_buf(0) with an empty checksum, before the frame
+        ' goes out, so a quick reply is not parsed at the old offset and then cut off.
+        Recdata_count = 0
+        CalibrationValue = 0
+
         ' The serial frame is sent only when the output buffer is empty; otherwise it is dropped
         ' and Timer2 is stopped.
         If (SerialPort1.IsOpen AndAlso SerialPort1.BytesToWrite = 0) Then
@@ -307,9 +312,6 @@ Partial Public Class mainwindows
             Timer2.Enabled = False
         End If
 
-        ' The reply parser starts again from data_buf(0) with an empty checksum.
-        Recdata_count = 0
-        CalibrationValue = 0
         Timer_ReadBack.Start()
         Windowset_Flag = False
 

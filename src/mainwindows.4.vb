@@ -232,9 +232,9 @@ Partial Public Class mainwindows
         ' These keys are the same ones the output window menus use for black, freeze and rotate,
         ' so editing one entry in the language file changes both places.
         Button16.Text = GetINI(Language, "黑屏", "Black", ".\default.ini")
-        Button17.Text = GetINI(Language, "冻结", "Black", ".\default.ini")
-        Button18.Text = GetINI(Language, "开关", "Black", ".\default.ini")
-        Button19.Text = GetINI(Language, "旋转", "Black", ".\default.ini")
+        Button17.Text = GetINI(Language, "冻结", "Freeze", ".\default.ini")
+        Button18.Text = GetINI(Language, "开关", "ON/OFF", ".\default.ini")
+        Button19.Text = GetINI(Language, "旋转", "Rotate", ".\default.ini")
 
         ' Runs after the preset captions are loaded and renames a preset only when it still holds
         ' the stock name in the other language, so a name the user typed is kept. With any

@@ -248,8 +248,9 @@ Partial Public Class mainwindows
     End Sub
 
     ''' <summary>
-    ''' Loops until the socket disconnects; each read sets ReadBack_En and Recdata_correct for other
-    ''' code to pick up. On Error Resume Next carries on past any failing statement.
+    ''' Loops until the socket disconnects; each read that succeeds sets ReadBack_En and
+    ''' Recdata_correct for other code to pick up. On Error Resume Next carries on past any failing
+    ''' statement.
     ''' </summary>
     Public Sub TCP_Receive()
 Receive_Again:
@@ -259,8 +260,11 @@ Receive_Again:
             If ClientSocket.Available > 0 Then
                 ClientSocket.Receive(data_buf)
                 Dim str As String = BitConverter.ToString(data_buf)
-                ReadBack_En = True
-                Recdata_correct = True
+                ' A failed read (the link closed or reset) leaves the old buffer, which is no reply.
+                If Err.Number = 0 Then
+                    ReadBack_En = True
+                    Recdata_correct = True
+                End If
                 GoTo Receive_Again
             End If
             GoTo Receive_Again

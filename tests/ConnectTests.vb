@@ -47,6 +47,31 @@ Public Class ConnectTests
     End Sub
 
     <Fact>
+    Public Sub A_failed_read_is_not_taken_as_a_reply()
+        ' A connected datagram socket whose peer has gone holds a datagram and the refusal of the
+        ' next send, so its read fails while data waits. TCP on loopback hands queued data over
+        ' before a reset, so it cannot fail a read this way.
+        Dim peer As New Socket(AddressFamily.InterNetwork, SocketType.Dgram, ProtocolType.Udp)
+        peer.Bind(New IPEndPoint(IPAddress.Loopback, 0))
+        Dim link As New Socket(AddressFamily.InterNetwork, SocketType.Dgram, ProtocolType.Udp)
+        link.Bind(New IPEndPoint(IPAddress.Loopback, 0))
+        link.Connect(peer.LocalEndPoint)
+        peer.SendTo(New Byte() {3, &HC, &HF1}, link.LocalEndPoint)
+        peer.Close()
+        link.Send(New Byte() {1})
+        Threading.Thread.Sleep(100)
+        Dim closed As Socket = Main.ClientSocket
+        Main.ClientSocket = link
+        Main.ReadBack_En = False : Main.Recdata_correct = False
+        Main.ReceiveThread = New Threading.Thread(AddressOf Main.TCP_Receive)
+        Main.ReceiveThread.Start()
+        Assert.True(Main.ReceiveThread.Join(3000))
+        Main.ClientSocket = closed
+        link.Close()
+        Assert.False(Main.ReadBack_En OrElse Main.Recdata_correct)
+    End Sub
+
+    <Fact>
     Public Sub Refused_connection_posts_a_notice()
         Dim listener As New TcpListener(IPAddress.Loopback, 0)
         listener.Start()
