@@ -40,13 +40,13 @@ Public Class LayerPreviewForm
     ''' <summary>
     ''' Sends the layer behind its siblings so an overlapped layer can be reached.
     ''' </summary>
-    Private Sub B_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DoubleClick
+    Private Sub LayerPreviewForm_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DoubleClick
         Me.SendToBack()
     End Sub
 
 
-    Private Sub B_FormClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
-        ' Paired with B_Load. The geometry flag is cleared last.
+    Private Sub LayerPreviewForm_FormClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
+        ' Paired with LayerPreviewForm_Load. The geometry flag is cleared last.
         mainwindows.Fist_loade_B = False
         mainwindows.senddata(3) = 1
         mainwindows.senddata(4) = 2
@@ -56,7 +56,7 @@ Public Class LayerPreviewForm
         mainwindows.Change_ONOFF_state_B = False
         '关闭窗口的时候要有对应的发送指令。
     End Sub
-    Private Sub B_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub LayerPreviewForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         On Error Resume Next
        mainwindows.Change_ONOFF_state_B = True
         mainwindows.Fist_loade_B = True
@@ -95,7 +95,7 @@ Public Class LayerPreviewForm
         Panel1.Height = Me.Height
     End Sub
 
-    Private Sub B_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+    Private Sub LayerPreviewForm_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         On Error Resume Next
 
         If Not mainwindows.WindowsResize_B Then
@@ -145,13 +145,13 @@ Public Class LayerPreviewForm
         End If
     End Sub
 
-    Private Sub B_ResizeBegin(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeBegin
+    Private Sub LayerPreviewForm_ResizeBegin(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeBegin
 
         mainwindows.Windowset_Flag = True
         WindowMove_Flag_Me = True
     End Sub
 
-    Private Sub B_PositionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Move
+    Private Sub LayerPreviewForm_PositionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Move
         On Error Resume Next
         ' Keeps the layer from starting at a negative position. Any value below 1 snaps to 0.
         If Me.Left < 1 Then
@@ -180,14 +180,14 @@ Public Class LayerPreviewForm
 
         End If
     End Sub
-    Private Sub Output1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel4.MouseDoubleClick
+    Private Sub Panel4_MouseDoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel4.MouseDoubleClick
         Me.SendToBack()
     End Sub
     ''' <summary>
     ''' Runs every 300 ms, since the timer starts enabled. Each tick refreshes the source label,
     ''' sends any pending geometry, and applies geometry that came from the device.
     ''' </summary>
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 发送延迟定时器.Tick
+    Private Sub 发送延迟定时器_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 发送延迟定时器.Tick
         On Error Resume Next
 
         ' Positions 2 to 7 hold the same codes the source menu sends (VGA 2, DVI 3, HDMI1 4, HDMI2
@@ -378,7 +378,7 @@ Public Class LayerPreviewForm
     ''' Runs on left mouse release over the control, not on ValueChanged. Stop then Start restarts
     ''' the 300 ms wait, so repeated clicks send once after the last one.
     ''' </summary>
-    Private Sub HS_B_ValueChanged(ByVal sender As System.Object, ByVal e As MouseEventArgs) Handles NumericUpDown_HS_B.MouseUp
+    Private Sub NumericUpDown_HS_B_MouseUp(ByVal sender As System.Object, ByVal e As MouseEventArgs) Handles NumericUpDown_HS_B.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
             LayerB_True_Hstart = Me.NumericUpDown_HS_B.Value
             AutoSize_SendCommand = True
@@ -390,7 +390,7 @@ Public Class LayerPreviewForm
         End If
 
     End Sub
-    Private Sub NumericUpDown_VS_B_ValueChanged(ByVal sender As System.Object, ByVal e As MouseEventArgs) Handles NumericUpDown_VS_B.MouseUp
+    Private Sub NumericUpDown_VS_B_MouseUp(ByVal sender As System.Object, ByVal e As MouseEventArgs) Handles NumericUpDown_VS_B.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
             LayerB_True_Vstart = Me.NumericUpDown_VS_B.Value
             AutoSize_SendCommand = True
@@ -402,7 +402,7 @@ Public Class LayerPreviewForm
         End If
 
     End Sub
-    Private Sub NumericUpDown_Width_B_ValueChanged(ByVal sender As System.Object, ByVal e As MouseEventArgs) Handles NumericUpDown_Width_B.MouseUp
+    Private Sub NumericUpDown_Width_B_MouseUp(ByVal sender As System.Object, ByVal e As MouseEventArgs) Handles NumericUpDown_Width_B.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
             LayerB_True_Width = Me.NumericUpDown_Width_B.Value
             AutoSize_SendCommand = True
@@ -414,7 +414,7 @@ Public Class LayerPreviewForm
         End If
 
     End Sub
-    Private Sub NumericUpDown_Height_B_ValueChanged(ByVal sender As System.Object, ByVal e As MouseEventArgs) Handles NumericUpDown_Height_B.MouseUp
+    Private Sub NumericUpDown_Height_B_MouseUp(ByVal sender As System.Object, ByVal e As MouseEventArgs) Handles NumericUpDown_Height_B.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
             LayerB_True_height = Me.NumericUpDown_Height_B.Value
             AutoSize_SendCommand = True

@@ -72,7 +72,7 @@ Public Class OutputWindow
         mainwindows.Change_ONOFF_state_A = False
     End Sub
 
-    Private Sub Output1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub OutputWindow_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
         mainwindows.Change_ONOFF_state_A = True
         mainwindows.Fist_loade_A = True
@@ -111,7 +111,7 @@ Public Class OutputWindow
         Panel1.Height = Me.Height
     End Sub
 
-    Private Sub Output1_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+    Private Sub OutputWindow_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         On Error Resume Next
 
         ' The offset is the device's own value minus the scaled window value, read as a big-endian
@@ -168,15 +168,12 @@ Public Class OutputWindow
 
     End Sub
 
-    ''' <summary>
-    ''' This runs on ResizeBegin, despite its name.
-    ''' </summary>
-    Private Sub Output1_MouseDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeBegin
+    Private Sub OutputWindow_ResizeBegin(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeBegin
         mainwindows.Windowset_Flag = True
         WindowMove_Flag_Me = True
     End Sub
 
-    Private Sub Output1_PositionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Move
+    Private Sub OutputWindow_PositionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Move
 
         On Error Resume Next
 
@@ -214,11 +211,11 @@ Public Class OutputWindow
         End If
     End Sub
 
-    Private Sub Output1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel4.MouseDoubleClick
+    Private Sub Panel4_MouseDoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel4.MouseDoubleClick
         Me.SendToBack()
     End Sub
 
-    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles 发送延迟定时器.Tick
+    Private Sub 发送延迟定时器_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles 发送延迟定时器.Tick
         On Error Resume Next
         Dim cz(9) As String
         cz(0) = "CV"
@@ -419,7 +416,7 @@ Public Class OutputWindow
     ''' Only a left mouse-up on the control commits the value. Keyboard entry alone does not change
     ''' LayerA_True_Hstart.
     ''' </summary>
-    Private Sub HS_A_ValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumericUpDown_HS_A.MouseUp
+    Private Sub NumericUpDown_HS_A_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumericUpDown_HS_A.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
 
             LayerA_True_Hstart = NumericUpDown_HS_A.Value
@@ -433,7 +430,7 @@ Public Class OutputWindow
         End If
     End Sub
 
-    Private Sub NumericUpDown_VS_A_ValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumericUpDown_VS_A.MouseUp
+    Private Sub NumericUpDown_VS_A_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumericUpDown_VS_A.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
             LayerA_True_Vstart = NumericUpDown_VS_A.Value
             AutoSize_SendCommand = True
@@ -446,7 +443,7 @@ Public Class OutputWindow
         End If
     End Sub
 
-    Private Sub NumericUpDown_Width_A_ValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumericUpDown_Width_A.MouseUp
+    Private Sub NumericUpDown_Width_A_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumericUpDown_Width_A.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
             LayerA_True_Width = NumericUpDown_Width_A.Value
             AutoSize_SendCommand = True
@@ -460,7 +457,7 @@ Public Class OutputWindow
         End If
     End Sub
 
-    Private Sub NumericUpDown_Height_A_ValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumericUpDown_Height_A.MouseUp
+    Private Sub NumericUpDown_Height_A_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumericUpDown_Height_A.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
 
             LayerA_True_height = NumericUpDown_Height_A.Value

@@ -40,13 +40,13 @@ Public Class OverlayLayerForm
     ''' <summary>
     ''' Double-clicking sends this window behind the others so layers underneath can be reached.
     ''' </summary>
-    Private Sub C_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DoubleClick
+    Private Sub OverlayLayerForm_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DoubleClick
         Me.SendToBack()
     End Sub
     ''' <summary>
     ''' Clearing Change_ONOFF_state_C stops the timer sending window settings for this layer.
     ''' </summary>
-    Private Sub C_FormClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
+    Private Sub OverlayLayerForm_FormClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
         mainwindows.Fist_loade_C = False
         mainwindows.senddata(3) = 2
         mainwindows.senddata(4) = 2
@@ -55,7 +55,7 @@ Public Class OverlayLayerForm
         mainwindows.Sendcommand(8, 12)
         mainwindows.Change_ONOFF_state_C = False
     End Sub
-    Private Sub C_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub OverlayLayerForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
         mainwindows.Change_ONOFF_state_C = True
         mainwindows.Fist_loade_C = True
@@ -90,7 +90,7 @@ Public Class OverlayLayerForm
         Me.Panel1.Width = Me.Width
         Me.Panel1.Height = Me.Height
     End Sub
-    Private Sub C_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+    Private Sub OverlayLayerForm_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         On Error Resume Next
         If mainwindows.WindowsResize_C = False Then
             ' Width offset is the device's reported width (bytes 43 and 44, high byte first) minus
@@ -141,11 +141,11 @@ Public Class OverlayLayerForm
             Me.NumericUpDown_Width_C.Visible = True
         End If
     End Sub
-    Private Sub C_ResizeBegin(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeBegin
+    Private Sub OverlayLayerForm_ResizeBegin(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeBegin
         mainwindows.Windowset_Flag = True
         Me.WindowMove_Flag_Me = True
     End Sub
-    Private Sub C_PositionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Move
+    Private Sub OverlayLayerForm_PositionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Move
         On Error Resume Next
         ' Negative positions are pulled back to 0. Setting Left or Top raises Move again.
         If Me.Left < 1 Then Me.Left = 0
@@ -171,14 +171,14 @@ Public Class OverlayLayerForm
 #End Region
 
 #Region "输入窗口 "
-    Private Sub Output1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel4.MouseDoubleClick
+    Private Sub Panel4_MouseDoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel4.MouseDoubleClick
         Me.SendToBack()
     End Sub
     ''' <summary>
     ''' Runs every 300 ms. The MouseUp handlers restart it, so the send happens 300 ms after the
     ''' last edit rather than on every click.
     ''' </summary>
-    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles 发送延迟定时器.Tick
+    Private Sub 发送延迟定时器_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles 发送延迟定时器.Tick
         On Error Resume Next
         ' Index 0 and 1 both show CV, and index 8 takes its text from mainwindows.Button3. A
         ' CH3_Src outside 0..9 raises an error that On Error Resume Next skips, so the label keeps
@@ -217,8 +217,8 @@ Public Class OverlayLayerForm
         End If
     End Sub
     ''' <summary>
-    ''' The byte 4 source codes match the positions in the InputName table in Timer1_Tick: CV 0, VGA
-    ''' 2, DVI 3, HDMI1 4, HDMI2 5, DP1 6, DP2 7, SDI 8.
+    ''' The byte 4 source codes match the positions in the InputName table in 发送延迟定时器_Tick: CV
+    ''' 0, VGA 2, DVI 3, HDMI1 4, HDMI2 5, DP1 6, DP2 7, SDI 8.
     ''' </summary>
     Private Sub CVToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CVToolStripMenuItem2.Click
         mainwindows.senddata(3) = 0
@@ -342,7 +342,7 @@ Public Class OverlayLayerForm
     ''' Handled on left-button release rather than ValueChanged, so the value read is the one after
     ''' the spinner click. The window is not moved here; the timer only sends the value.
     ''' </summary>
-    Private Sub HS_C_ValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumericUpDown_HS_C.MouseUp
+    Private Sub NumericUpDown_HS_C_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumericUpDown_HS_C.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
             LayerC_True_Hstart = NumericUpDown_HS_C.Value
             AutoSize_SendCommand = True                             '窗口大小改变后  发送设置指令标志
@@ -352,7 +352,7 @@ Public Class OverlayLayerForm
             WindowResize_Flag_Me = False
         End If
     End Sub
-    Private Sub NumericUpDown_VS_C_ValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumericUpDown_VS_C.MouseUp
+    Private Sub NumericUpDown_VS_C_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumericUpDown_VS_C.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
             LayerC_True_Vstart = NumericUpDown_VS_C.Value
             AutoSize_SendCommand = True                             '窗口大小改变后  发送设置指令标志
@@ -362,7 +362,7 @@ Public Class OverlayLayerForm
             WindowResize_Flag_Me = False
         End If
     End Sub
-    Private Sub NumericUpDown_Width_C_ValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumericUpDown_Width_C.MouseUp
+    Private Sub NumericUpDown_Width_C_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumericUpDown_Width_C.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
             LayerC_True_Width = NumericUpDown_Width_C.Value
             AutoSize_SendCommand = True                             '窗口大小改变后  发送设置指令标志
@@ -372,7 +372,7 @@ Public Class OverlayLayerForm
             WindowMove_Flag_Me = False
         End If
     End Sub
-    Private Sub NumericUpDown_Height_C_ValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumericUpDown_Height_C.MouseUp
+    Private Sub NumericUpDown_Height_C_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumericUpDown_Height_C.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
             LayerC_True_height = NumericUpDown_Height_C.Value
             AutoSize_SendCommand = True                             '窗口大小改变后  发送设置指令标志

@@ -98,7 +98,7 @@ Public Class PRESET
     End Sub
 
     '调取通道：调用已保存的通道
-    Private Sub Button18_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 调取.Click
+    Private Sub 调取_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 调取.Click
         '调取输出标志
         mainwindows.senddata(3) = 0
         mainwindows.senddata(4) = 1

@@ -43,14 +43,14 @@ Public Class PipLayerForm
     ''' <summary>
     ''' Sends this layer behind its siblings so a window underneath it can be reached.
     ''' </summary>
-    Private Sub D_DoubleClick(sender As Object, e As EventArgs) Handles Me.DoubleClick
+    Private Sub PipLayerForm_DoubleClick(sender As Object, e As EventArgs) Handles Me.DoubleClick
         Me.SendToBack()
     End Sub
 
     ''' <summary>
     ''' Clears the loaded and on/off state and sends the counterpart of the command sent in Load.
     ''' </summary>
-    Private Sub D_FormClosed(sender As Object, e As EventArgs) Handles Me.FormClosed
+    Private Sub PipLayerForm_FormClosed(sender As Object, e As EventArgs) Handles Me.FormClosed
         mainwindows.Fist_loade_D = False
         mainwindows.senddata(3) = &H3
         mainwindows.senddata(4) = &H2
@@ -60,7 +60,7 @@ Public Class PipLayerForm
         mainwindows.Change_ONOFF_state_D = False
     End Sub
 
-    Private Sub D_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub PipLayerForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' On Error Resume Next also skips a NumericUpDown assignment outside 0..65536, leaving
         ' that box at its old value.
@@ -114,7 +114,7 @@ Public Class PipLayerForm
         Panel1.Height = Me.Height
     End Sub
 
-    Private Sub D_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
+    Private Sub PipLayerForm_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
         On Error Resume Next
 
 
@@ -173,13 +173,13 @@ Public Class PipLayerForm
 
     End Sub
 
-    Private Sub D_ResizeBegin(sender As Object, e As EventArgs) Handles MyBase.ResizeBegin
+    Private Sub PipLayerForm_ResizeBegin(sender As Object, e As EventArgs) Handles MyBase.ResizeBegin
         mainwindows.Windowset_Flag = True
         Me.WindowMove_Flag_Me = True
 
     End Sub
 
-    Private Sub D_PositionChanged(sender As Object, e As EventArgs) Handles MyBase.Move
+    Private Sub PipLayerForm_PositionChanged(sender As Object, e As EventArgs) Handles MyBase.Move
         On Error Resume Next
 
         ' Keeps the window from going past the canvas's left or top edge.
@@ -221,11 +221,11 @@ Public Class PipLayerForm
   
     End Sub
 
-    Private Sub Output1_MouseDoubleClick(sender As Object, e As EventArgs) Handles Panel4.MouseDoubleClick
+    Private Sub Panel4_MouseDoubleClick(sender As Object, e As EventArgs) Handles Panel4.MouseDoubleClick
         Me.SendToBack()
     End Sub
 
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles 发送延迟定时器.Tick
+    Private Sub 发送延迟定时器_Tick(sender As Object, e As EventArgs) Handles 发送延迟定时器.Tick
 
 
         On Error Resume Next
@@ -431,7 +431,7 @@ Public Class PipLayerForm
     ''' Only a left mouse release on the box copies its value. Restarting the timer delays the send
     ''' until 300 ms after the last click.
     ''' </summary>
-    Private Sub HS_D_ValueChanged(sender As Object, e As MouseEventArgs) Handles NumericUpDown_HS_D.MouseUp
+    Private Sub NumericUpDown_HS_D_MouseUp(sender As Object, e As MouseEventArgs) Handles NumericUpDown_HS_D.MouseUp
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Me.LayerD_True_Hstart = NumericUpDown_HS_D.Value
@@ -446,7 +446,7 @@ Public Class PipLayerForm
 
     End Sub
 
-    Private Sub NumericUpDown_VS_D_ValueChanged(sender As Object, e As MouseEventArgs) Handles NumericUpDown_VS_D.MouseUp
+    Private Sub NumericUpDown_VS_D_MouseUp(sender As Object, e As MouseEventArgs) Handles NumericUpDown_VS_D.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Me.LayerD_True_Vstart = NumericUpDown_VS_D.Value
             Me.AutoSize_SendCommand = True
@@ -459,7 +459,7 @@ Public Class PipLayerForm
 
     End Sub
 
-    Private Sub NumericUpDown_Width_D_ValueChanged(sender As Object, e As MouseEventArgs) Handles NumericUpDown_Width_D.MouseUp
+    Private Sub NumericUpDown_Width_D_MouseUp(sender As Object, e As MouseEventArgs) Handles NumericUpDown_Width_D.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Me.LayerD_True_Width = NumericUpDown_Width_D.Value
             Me.AutoSize_SendCommand = True
@@ -471,7 +471,7 @@ Public Class PipLayerForm
         End If
     End Sub
 
-    Private Sub NumericUpDown_Height_D_ValueChanged(sender As Object, e As MouseEventArgs) Handles NumericUpDown_Height_D.MouseUp
+    Private Sub NumericUpDown_Height_D_MouseUp(sender As Object, e As MouseEventArgs) Handles NumericUpDown_Height_D.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Me.LayerD_True_height = NumericUpDown_Height_D.Value
             Me.AutoSize_SendCommand = True

@@ -1,10 +1,10 @@
 Public Class RES_Set
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 下一步.Click
+    Private Sub 下一步_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 下一步.Click
         SpliceLeader.Show()
         Me.Close()
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 取消.Click
+    Private Sub 取消_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 取消.Click
         Me.Close()
     End Sub
 
@@ -78,7 +78,7 @@ Public Class RES_Set
     ''' <summary>
     ''' N only acts while the Next button has focus, matching the "(N)" in its text.
     ''' </summary>
-    Private Sub Button1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles 下一步.KeyDown
+    Private Sub 下一步_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles 下一步.KeyDown
         If (e.KeyCode = Keys.N) Then
             SpliceLeader.Show()
             Me.Close()

@@ -58,7 +58,7 @@ Public Class Settings
 
     End Sub
 
-    Private Sub TrackBar1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar2.Scroll
+    Private Sub TrackBar2_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar2.Scroll
         ' Setting the value raises ValueChanged, which sends the brightness, so dragging sends one
         ' command per step.
         Me.NumericUpDown2.Value = Me.TrackBar2.Value
@@ -75,7 +75,7 @@ Public Class Settings
         mainwindows.Sendcommand(8, 16)
     End Sub
 
-    Private Sub TrackBar1_Scroll_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar1.Scroll
+    Private Sub TrackBar1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar1.Scroll
         Me.NumericUpDown1.Value = Me.TrackBar1.Value / 10
     End Sub
 

@@ -128,17 +128,17 @@ Public Class SpliceLeader
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this handles 上一步 on step three and returns to step two. The left arrow on
-    ''' step two is handled by Button4_Click_1. Both panels share the same place and size, so only
-    ''' visibility switches the step.
+    ''' 上一步 on step three returns to step two. The left arrow on step two is handled by
+    ''' Button4_Click. Both panels share the same place and size, so only visibility switches the
+    ''' step.
     ''' </summary>
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 上一步.Click
+    Private Sub 上一步_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 上一步.Click
         Panel2.Visible = True
         Panel1.Visible = False
     End Sub
 
 
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_Splice.Tick
+    Private Sub Timer_Splice_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_Splice.Tick
         Dim picH, picV As Integer
 
         ' The preview area is 828 by 516 form pixels with its top-left corner at (104, 44). Every
@@ -546,7 +546,7 @@ Public Class SpliceLeader
         End Select
     End Sub
 
-    Private Sub Button4_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         ' Steps down and wraps from 1 to 7, mirroring the right arrow.
         If splice_mode > 1 Then
             splice_mode = splice_mode - 1
@@ -572,19 +572,19 @@ Public Class SpliceLeader
         End Select
     End Sub
 
-    Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Splice_3.MouseUp
+    Private Sub Splice_3_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Splice_3.MouseUp
 
 
     End Sub
 
-    Private Sub PictureBox5_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Splice_4.MouseUp
+    Private Sub Splice_4_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Splice_4.MouseUp
 
     End Sub
 
-    Private Sub PictureBox3_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Splice_2.MouseUp
+    Private Sub Splice_2_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Splice_2.MouseUp
     End Sub
 
-    Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Splice_1.MouseUp
+    Private Sub Splice_1_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Splice_1.MouseUp
     End Sub
 
     Private Sub Timer_ReadSplicedata_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_ReadSplicedata.Tick

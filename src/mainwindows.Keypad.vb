@@ -22,7 +22,7 @@ Partial Public Class mainwindows
         End If
     End Sub
 
-    Private Sub Button5_Click_1(sender As Object, e As EventArgs) Handles Button5.Click
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         If Change_input_OLD_state <> 9 Then
             Change_input_Source = 7
             senddata(3) = 0
@@ -37,7 +37,7 @@ Partial Public Class mainwindows
         End If
     End Sub
 
-    Private Sub Button13_Click_1(sender As Object, e As EventArgs) Handles Button13.Click
+    Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
         If Change_input_OLD_state <> 9 Then
             Change_input_Source = 4
             senddata(3) = 0
@@ -96,7 +96,7 @@ Partial Public Class mainwindows
         Connect.Show()
     End Sub
 
-    Private Sub Button14_Click_1(sender As Object, e As EventArgs) Handles Button14.Click
+    Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
         LayerLayout.Show()
     End Sub
 

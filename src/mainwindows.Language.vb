@@ -125,8 +125,8 @@ Partial Public Class mainwindows
         SpliceLeader.Label8.Text = GetINI(Language, "水平起始", "N/A", ".\default.ini")
         SpliceLeader.Label7.Text = GetINI(Language, "垂直起始", "N/A", ".\default.ini")
 
-        ' OutputWindow, B, C and D receive the same twelve keys. A caption added to one of them
-        ' needs adding to the other three to stay consistent.
+        ' OutputWindow, LayerPreviewForm, OverlayLayerForm and PipLayerForm receive the same twelve
+        ' keys. A caption added to one of them needs adding to the other three to stay consistent.
         OutputWindow.窗口位置.Text = GetINI(Language, "窗口位置", "N/A", ".\default.ini")
         OutputWindow.窗口大小.Text = GetINI(Language, "窗口大小", "N/A", ".\default.ini")
         OutputWindow.主画面信号源.Text = GetINI(Language, "信号源", "N/A", ".\default.ini")

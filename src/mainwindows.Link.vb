@@ -16,7 +16,7 @@ Partial Public Class mainwindows
         GetINI = Microsoft.VisualBasic.Left(strBuffer, InStr(strBuffer, vbNullChar) - 1)
     End Function
 
-    Private Sub mainwindows_Max(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+    Private Sub mainwindows_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         '根据窗口大小调节控件
         图层设置.Width = Me.Width - 150
         图层设置.Height = Me.Height - 102
@@ -25,7 +25,7 @@ Partial Public Class mainwindows
         ' Keeps KeyPad horizontally centred after a resize.
         KeyPad.Left = Me.Width / 2 - KeyPad.Width / 2
     End Sub
-    Private Sub mainwindows_closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
+    Private Sub mainwindows_FormClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
         ' Shutdown on a socket that is not connected throws, so it is guarded.
         If ClientSocket.Connected Then
             ClientSocket.Shutdown(Net.Sockets.SocketShutdown.Both)
@@ -330,7 +330,7 @@ Partial Public Class mainwindows
         Sendcommand(8, &HA)
     End Sub
 
-    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_ReadBack.Tick
+    Private Sub Timer_ReadBack_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_ReadBack.Tick
         ' Err is shared with handlers using On Error Resume Next; error 57 stops polling for good.
         If Err.Number = 57 Then
             Timer_ReadBack.Enabled = False

@@ -8,7 +8,7 @@ Partial Public Class mainwindows
     ''' Recalls the selected preset. The frame is sent before the slot check, so that check only
     ''' chooses between the progress dialog and the empty-slot notice.
     ''' </summary>
-    Private Sub Button18_Click_1(sender As Object, e As EventArgs) Handles 调取.Click
+    Private Sub 调取_Click(sender As Object, e As EventArgs) Handles 调取.Click
         ' The dialog text is set before Show below. For an empty slot the dialog is prepared but
         ' never shown.
         Msgbox_HJ.Label1.Text = GetINI(Language, "模式调取中", "N/A", ".\default.ini")
@@ -185,7 +185,7 @@ Partial Public Class mainwindows
         Change_KeyLED_State()
     End Sub
     '预设通道
-    Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs) Handles 预设1.CheckedChanged
+    Private Sub 预设1_CheckedChanged(sender As Object, e As EventArgs) Handles 预设1.CheckedChanged
         ' CheckedChanged is raised on unchecking as well as checking, so this handler also runs
         ' when another preset takes the selection.
         Change_KeyLED_State()
@@ -200,40 +200,40 @@ Partial Public Class mainwindows
         Timer_select_clear.Start()
     End Sub
     '更换模式提示#############################################################################
-    Private Sub RadioButton1_Hover(sender As Object, e As EventArgs) Handles 预设1.MouseHover
+    Private Sub 预设1_MouseHover(sender As Object, e As EventArgs) Handles 预设1.MouseHover
         ' Language is read on every hover, so the tooltip follows the current language setting
         ' without reloading the form.
         ToolTip1.SetToolTip(预设1, GetINI(Language, "右键可重命名", "N/A", ".\default.ini"))
     End Sub
-    Private Sub RadioButton2_Hover(sender As Object, e As EventArgs) Handles 预设2.MouseHover
+    Private Sub 预设2_MouseHover(sender As Object, e As EventArgs) Handles 预设2.MouseHover
         ToolTip1.SetToolTip(预设2, GetINI(Language, "右键可重命名", "N/A", ".\default.ini"))
     End Sub
-    Private Sub RadioButton3_Hover(sender As Object, e As EventArgs) Handles 预设3.MouseHover
+    Private Sub 预设3_MouseHover(sender As Object, e As EventArgs) Handles 预设3.MouseHover
         ToolTip1.SetToolTip(预设3, GetINI(Language, "右键可重命名", "N/A", ".\default.ini"))
     End Sub
-    Private Sub RadioButton4_Hover(sender As Object, e As EventArgs) Handles 预设4.MouseHover
+    Private Sub 预设4_MouseHover(sender As Object, e As EventArgs) Handles 预设4.MouseHover
         ToolTip1.SetToolTip(预设4, GetINI(Language, "右键可重命名", "N/A", ".\default.ini"))
     End Sub
-    Private Sub RadioButton5_Hover(sender As Object, e As EventArgs) Handles 预设5.MouseHover
+    Private Sub 预设5_MouseHover(sender As Object, e As EventArgs) Handles 预设5.MouseHover
         ToolTip1.SetToolTip(预设5, GetINI(Language, "右键可重命名", "N/A", ".\default.ini"))
     End Sub
-    Private Sub RadioButton6_Hover(sender As Object, e As EventArgs) Handles 预设6.MouseHover
+    Private Sub 预设6_MouseHover(sender As Object, e As EventArgs) Handles 预设6.MouseHover
         ToolTip1.SetToolTip(预设6, GetINI(Language, "右键可重命名", "N/A", ".\default.ini"))
     End Sub
-    Private Sub RadioButton7_Hover(sender As Object, e As EventArgs) Handles 预设7.MouseHover
+    Private Sub 预设7_MouseHover(sender As Object, e As EventArgs) Handles 预设7.MouseHover
         ToolTip1.SetToolTip(预设7, GetINI(Language, "右键可重命名", "N/A", ".\default.ini"))
     End Sub
-    Private Sub RadioButton8_Hover(sender As Object, e As EventArgs) Handles 预设8.MouseHover
+    Private Sub 预设8_MouseHover(sender As Object, e As EventArgs) Handles 预设8.MouseHover
         ToolTip1.SetToolTip(预设8, GetINI(Language, "右键可重命名", "N/A", ".\default.ini"))
     End Sub
-    Private Sub RadioButton9_Hover(sender As Object, e As EventArgs) Handles 预设9.MouseHover
+    Private Sub 预设9_MouseHover(sender As Object, e As EventArgs) Handles 预设9.MouseHover
         ToolTip1.SetToolTip(预设9, GetINI(Language, "右键可重命名", "N/A", ".\default.ini"))
     End Sub
-    Private Sub RadioButton10_Hover(sender As Object, e As EventArgs) Handles 预设10.MouseHover
+    Private Sub 预设10_MouseHover(sender As Object, e As EventArgs) Handles 预设10.MouseHover
         ToolTip1.SetToolTip(预设10, GetINI(Language, "右键可重命名", "N/A", ".\default.ini"))
     End Sub
     '###############################################################################################
-    Private Sub RadioButton2_CheckedChanged(sender As Object, e As EventArgs) Handles 预设2.CheckedChanged
+    Private Sub 预设2_CheckedChanged(sender As Object, e As EventArgs) Handles 预设2.CheckedChanged
         Change_KeyLED_State()
         预设2.BackColor = Color.SlateGray
         Selected_Preset_Channel = 1
@@ -241,7 +241,7 @@ Partial Public Class mainwindows
         Timer_select_clear.Enabled = True
         Timer_select_clear.Start()
     End Sub
-    Private Sub RadioButton3_CheckedChanged(sender As Object, e As EventArgs) Handles 预设3.CheckedChanged
+    Private Sub 预设3_CheckedChanged(sender As Object, e As EventArgs) Handles 预设3.CheckedChanged
         Change_KeyLED_State()
         预设3.BackColor = Color.SlateGray
         Selected_Preset_Channel = 2
@@ -249,7 +249,7 @@ Partial Public Class mainwindows
         Timer_select_clear.Enabled = True
         Timer_select_clear.Start()
     End Sub
-    Private Sub RadioButton4_CheckedChanged(sender As Object, e As EventArgs) Handles 预设4.CheckedChanged
+    Private Sub 预设4_CheckedChanged(sender As Object, e As EventArgs) Handles 预设4.CheckedChanged
         Change_KeyLED_State()
         预设4.BackColor = Color.SlateGray
         Selected_Preset_Channel = 3
@@ -257,7 +257,7 @@ Partial Public Class mainwindows
         Timer_select_clear.Enabled = True
         Timer_select_clear.Start()
     End Sub
-    Private Sub RadioButton5_CheckedChanged(sender As Object, e As EventArgs) Handles 预设5.CheckedChanged
+    Private Sub 预设5_CheckedChanged(sender As Object, e As EventArgs) Handles 预设5.CheckedChanged
         Change_KeyLED_State()
         预设5.BackColor = Color.SlateGray
         Selected_Preset_Channel = 4
@@ -265,7 +265,7 @@ Partial Public Class mainwindows
         Timer_select_clear.Enabled = True
         Timer_select_clear.Start()
     End Sub
-    Private Sub RadioButton6_CheckedChanged(sender As Object, e As EventArgs) Handles 预设6.CheckedChanged
+    Private Sub 预设6_CheckedChanged(sender As Object, e As EventArgs) Handles 预设6.CheckedChanged
         Change_KeyLED_State()
         预设6.BackColor = Color.SlateGray
         Selected_Preset_Channel = 5
@@ -273,7 +273,7 @@ Partial Public Class mainwindows
         Timer_select_clear.Enabled = True
         Timer_select_clear.Start()
     End Sub
-    Private Sub RadioButton7_CheckedChanged(sender As Object, e As EventArgs) Handles 预设7.CheckedChanged
+    Private Sub 预设7_CheckedChanged(sender As Object, e As EventArgs) Handles 预设7.CheckedChanged
         Change_KeyLED_State()
         预设7.BackColor = Color.SlateGray
         Selected_Preset_Channel = 6
@@ -281,7 +281,7 @@ Partial Public Class mainwindows
         Timer_select_clear.Enabled = True
         Timer_select_clear.Start()
     End Sub
-    Private Sub RadioButton8_CheckedChanged(sender As Object, e As EventArgs) Handles 预设8.CheckedChanged
+    Private Sub 预设8_CheckedChanged(sender As Object, e As EventArgs) Handles 预设8.CheckedChanged
         Change_KeyLED_State()
         预设8.BackColor = Color.SlateGray
         Selected_Preset_Channel = 7
@@ -289,7 +289,7 @@ Partial Public Class mainwindows
         Timer_select_clear.Enabled = True
         Timer_select_clear.Start()
     End Sub
-    Private Sub RadioButton9_CheckedChanged(sender As Object, e As EventArgs) Handles 预设9.CheckedChanged
+    Private Sub 预设9_CheckedChanged(sender As Object, e As EventArgs) Handles 预设9.CheckedChanged
         Change_KeyLED_State()
         预设9.BackColor = Color.SlateGray
         Selected_Preset_Channel = 8
@@ -297,7 +297,7 @@ Partial Public Class mainwindows
         Timer_select_clear.Enabled = True
         Timer_select_clear.Start()
     End Sub
-    Private Sub RadioButton10_CheckedChanged(sender As Object, e As EventArgs) Handles 预设10.CheckedChanged
+    Private Sub 预设10_CheckedChanged(sender As Object, e As EventArgs) Handles 预设10.CheckedChanged
         Change_KeyLED_State()
         预设10.BackColor = Color.SlateGray
         Selected_Preset_Channel = 9
@@ -366,10 +366,10 @@ Partial Public Class mainwindows
         End Select
     End Sub
     ''' <summary>
-    ''' Despite its name, this handles KeyDown. Enter commits a non-empty name. Empty text keeps the
-    ''' old name and writes nothing, while text of only spaces is accepted.
+    ''' Enter commits a non-empty name. Empty text keeps the old name and writes nothing, while
+    ''' text of only spaces is accepted.
     ''' </summary>
-    Private Sub TextBox1_TextChanged(sender As Object, e As KeyEventArgs) Handles TextBox1.KeyDown
+    Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox1.KeyDown
         If e.KeyCode = Keys.Enter Then
             If TextBox1.Text.Length > 0 Then
                 预设1.Text = TextBox1.Text
@@ -382,7 +382,7 @@ Partial Public Class mainwindows
             TextBox1.Visible = False
         End If
     End Sub
-    Private Sub TextBox2_TextChanged(sender As Object, e As KeyEventArgs) Handles TextBox2.KeyDown
+    Private Sub TextBox2_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox2.KeyDown
         If e.KeyCode = Keys.Enter Then
             If TextBox2.Text.Length > 0 Then
                 预设2.Text = TextBox2.Text
@@ -393,7 +393,7 @@ Partial Public Class mainwindows
             TextBox2.Visible = False
         End If
     End Sub
-    Private Sub TextBox3_TextChanged(sender As Object, e As KeyEventArgs) Handles TextBox3.KeyDown
+    Private Sub TextBox3_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox3.KeyDown
         If e.KeyCode = Keys.Enter Then
             If TextBox3.Text.Length > 0 Then
                 预设3.Text = TextBox3.Text
@@ -404,7 +404,7 @@ Partial Public Class mainwindows
             TextBox3.Visible = False
         End If
     End Sub
-    Private Sub TextBox4_TextChanged(sender As Object, e As KeyEventArgs) Handles TextBox4.KeyDown
+    Private Sub TextBox4_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox4.KeyDown
         If e.KeyCode = Keys.Enter Then
             If TextBox4.Text.Length > 0 Then
                 预设4.Text = TextBox4.Text
@@ -415,7 +415,7 @@ Partial Public Class mainwindows
             TextBox4.Visible = False
         End If
     End Sub
-    Private Sub TextBox5_TextChanged(sender As Object, e As KeyEventArgs) Handles TextBox5.KeyDown
+    Private Sub TextBox5_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox5.KeyDown
         If e.KeyCode = Keys.Enter Then
             If TextBox5.Text.Length > 0 Then
                 预设5.Text = TextBox5.Text
@@ -426,7 +426,7 @@ Partial Public Class mainwindows
             TextBox5.Visible = False
         End If
     End Sub
-    Private Sub TextBox6_TextChanged(sender As Object, e As KeyEventArgs) Handles TextBox6.KeyDown
+    Private Sub TextBox6_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox6.KeyDown
         If e.KeyCode = Keys.Enter Then
             If TextBox6.Text.Length > 0 Then
                 预设6.Text = TextBox6.Text
@@ -437,7 +437,7 @@ Partial Public Class mainwindows
             TextBox6.Visible = False
         End If
     End Sub
-    Private Sub TextBox7_TextChanged(sender As Object, e As KeyEventArgs) Handles TextBox7.KeyDown
+    Private Sub TextBox7_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox7.KeyDown
         If e.KeyCode = Keys.Enter Then
             If TextBox7.Text.Length > 0 Then
                 预设7.Text = TextBox7.Text
@@ -448,7 +448,7 @@ Partial Public Class mainwindows
             TextBox7.Visible = False
         End If
     End Sub
-    Private Sub TextBox8_TextChanged(sender As Object, e As KeyEventArgs) Handles TextBox8.KeyDown
+    Private Sub TextBox8_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox8.KeyDown
         If e.KeyCode = Keys.Enter Then
             If TextBox8.Text.Length > 0 Then
                 预设8.Text = TextBox8.Text
@@ -459,7 +459,7 @@ Partial Public Class mainwindows
             TextBox8.Visible = False
         End If
     End Sub
-    Private Sub TextBox9_TextChanged(sender As Object, e As KeyEventArgs) Handles TextBox9.KeyDown
+    Private Sub TextBox9_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox9.KeyDown
         If e.KeyCode = Keys.Enter Then
             If TextBox9.Text.Length > 0 Then
                 预设9.Text = TextBox9.Text
@@ -470,7 +470,7 @@ Partial Public Class mainwindows
             TextBox9.Visible = False
         End If
     End Sub
-    Private Sub TextBox10_TextChanged(sender As Object, e As KeyEventArgs) Handles TextBox10.KeyDown
+    Private Sub TextBox10_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox10.KeyDown
         If e.KeyCode = Keys.Enter Then
             If TextBox10.Text.Length > 0 Then
                 预设10.Text = TextBox10.Text
@@ -519,34 +519,34 @@ Partial Public Class mainwindows
     ''' Raised by any mouse button, so a right-click also selects this preset before the rename menu
     ''' item reads Selected_Preset_Channel.
     ''' </summary>
-    Private Sub RadioButton1_GotFocus(sender As Object, e As EventArgs) Handles 预设1.MouseDown
+    Private Sub 预设1_MouseDown(sender As Object, e As EventArgs) Handles 预设1.MouseDown
         Selected_Preset_Channel = 0
     End Sub
-    Private Sub RadioButton2_GotFocus(sender As Object, e As EventArgs) Handles 预设2.MouseDown
+    Private Sub 预设2_MouseDown(sender As Object, e As EventArgs) Handles 预设2.MouseDown
         Selected_Preset_Channel = 1
     End Sub
-    Private Sub RadioButton3_GotFocus(sender As Object, e As EventArgs) Handles 预设3.MouseDown
+    Private Sub 预设3_MouseDown(sender As Object, e As EventArgs) Handles 预设3.MouseDown
         Selected_Preset_Channel = 2
     End Sub
-    Private Sub RadioButton4_GotFocus(sender As Object, e As EventArgs) Handles 预设4.MouseDown
+    Private Sub 预设4_MouseDown(sender As Object, e As EventArgs) Handles 预设4.MouseDown
         Selected_Preset_Channel = 3
     End Sub
-    Private Sub RadioButton5_GotFocus(sender As Object, e As EventArgs) Handles 预设5.MouseDown
+    Private Sub 预设5_MouseDown(sender As Object, e As EventArgs) Handles 预设5.MouseDown
         Selected_Preset_Channel = 4
     End Sub
-    Private Sub RadioButton6_GotFocus(sender As Object, e As EventArgs) Handles 预设6.MouseDown
+    Private Sub 预设6_MouseDown(sender As Object, e As EventArgs) Handles 预设6.MouseDown
         Selected_Preset_Channel = 5
     End Sub
-    Private Sub RadioButton7_GotFocus(sender As Object, e As EventArgs) Handles 预设7.MouseDown
+    Private Sub 预设7_MouseDown(sender As Object, e As EventArgs) Handles 预设7.MouseDown
         Selected_Preset_Channel = 6
     End Sub
-    Private Sub RadioButton8_GotFocus(sender As Object, e As EventArgs) Handles 预设8.MouseDown
+    Private Sub 预设8_MouseDown(sender As Object, e As EventArgs) Handles 预设8.MouseDown
         Selected_Preset_Channel = 7
     End Sub
-    Private Sub RadioButton9_GotFocus(sender As Object, e As EventArgs) Handles 预设9.MouseDown
+    Private Sub 预设9_MouseDown(sender As Object, e As EventArgs) Handles 预设9.MouseDown
         Selected_Preset_Channel = 8
     End Sub
-    Private Sub RadioButton10_GotFocus(sender As Object, e As EventArgs) Handles 预设10.MouseDown
+    Private Sub 预设10_MouseDown(sender As Object, e As EventArgs) Handles 预设10.MouseDown
         Selected_Preset_Channel = 9
     End Sub
     '信息发送板 #################################################################################################################################################################################
@@ -573,13 +573,13 @@ Partial Public Class mainwindows
     End Sub
     '切换模式完成自动复位初始化 XXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXX
     Public Sub LayersReload()
-        ' Sets all four layer flags. Timer3_Tick_1 sets the same flags once its timer fires.
+        ' Sets all four layer flags. Timer3_Tick sets the same flags once its timer fires.
         Fist_loade_A = True
         Fist_loade_B = True
         Fist_loade_C = True
         Fist_loade_D = True
     End Sub
-    Private Sub Timer3_Tick_1(sender As Object, e As EventArgs) Handles Timer3.Tick
+    Private Sub Timer3_Tick(sender As Object, e As EventArgs) Handles Timer3.Tick
         ' The timer is stopped first so the tick runs only once per Start.
         Timer3.Stop()
         Fist_loade_A = True
@@ -678,7 +678,7 @@ Partial Public Class mainwindows
         senddata(6) = &H0
         Sendcommand(8, &H2)
     End Sub
-    Private Sub Button11_Click_1(sender As Object, e As EventArgs) Handles Button11.Click
+    Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
         If Change_input_OLD_state = &H9 Then MsgBox(GetINI(Language, "BLACK模式，请按BLACK键退出BLACK模式", "N/A", ".\default.ini")) : Exit Sub
         Change_input_Source = &H2
         senddata(3) = &H0
