@@ -47,7 +47,7 @@ Public Class LayerPreviewForm
 
     Private Sub LayerPreviewForm_FormClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
         ' Paired with LayerPreviewForm_Load. The geometry flag is cleared last.
-        mainwindows.Fist_loade_B = False
+        mainwindows.First_load_B = False
         mainwindows.senddata(3) = 1
         mainwindows.senddata(4) = 2
         mainwindows.senddata(5) = 0
@@ -59,7 +59,7 @@ Public Class LayerPreviewForm
     Private Sub LayerPreviewForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         On Error Resume Next
        mainwindows.Change_ONOFF_state_B = True
-        mainwindows.Fist_loade_B = True
+        mainwindows.First_load_B = True
         mainwindows.WindowsResize_B = False
         WindowResize_Flag_Me = False
         WindowMove_Flag_Me = False
@@ -194,8 +194,8 @@ Public Class LayerPreviewForm
         ' 5, DP1 6, DP2 7), so CH2_Src indexes this list directly. Positions 0 and 1 both read CV.
         ' Under On Error Resume Next, an index past the end skips the assignment and leaves Label3
         ' as it was.
-        Dim My_list = New String() {"CV", "CV", "VGA", "DVI", "HDMI1", "HDMI2", "DP1", "DP2", mainwindows.Button3.Text, Nothing}
-        Label3.Text = My_list(mainwindows.CH2_Src)
+        Dim InputName = New String() {"CV", "CV", "VGA", "DVI", "HDMI1", "HDMI2", "DP1", "DP2", mainwindows.Button3.Text, Nothing}
+        Label3.Text = InputName(mainwindows.CH2_Src)
         ' Change_ONOFF_state_B is set True on load and False on close, so geometry is never sent
         ' while the form is closed. The request flag is cleared first, so each request is sent
         ' only once.
@@ -384,7 +384,7 @@ Public Class LayerPreviewForm
             AutoSize_SendCommand = True
             发送延迟定时器.Stop()
             发送延迟定时器.Start()
-            mainwindows.Fist_loade_B = True
+            mainwindows.First_load_B = True
             WindowResize_Flag_Me = False
             mainwindows.Windowset_Flag = True
         End If
@@ -396,7 +396,7 @@ Public Class LayerPreviewForm
             AutoSize_SendCommand = True
             发送延迟定时器.Stop()
             发送延迟定时器.Start()
-            mainwindows.Fist_loade_B = True
+            mainwindows.First_load_B = True
             WindowResize_Flag_Me = False
             mainwindows.Windowset_Flag = True
         End If
@@ -408,7 +408,7 @@ Public Class LayerPreviewForm
             AutoSize_SendCommand = True
             发送延迟定时器.Stop()
             发送延迟定时器.Start()
-            mainwindows.Fist_loade_B = True
+            mainwindows.First_load_B = True
             WindowMove_Flag_Me = False
             mainwindows.Windowset_Flag = True
         End If
@@ -420,7 +420,7 @@ Public Class LayerPreviewForm
             AutoSize_SendCommand = True
             发送延迟定时器.Stop()
             发送延迟定时器.Start()
-            mainwindows.Fist_loade_B = True
+            mainwindows.First_load_B = True
             WindowMove_Flag_Me = False
             mainwindows.Windowset_Flag = True
         End If
@@ -558,7 +558,7 @@ Public Class LayerPreviewForm
          ' is restarted so readback waits until after this send.
          If WindowMove_Flag_Me Or mainwindows.Windowset_Flag Then
             AutoSize_SendCommand = True
-            mainwindows.Fist_loade_B = True
+            mainwindows.First_load_B = True
             WindowMove_Flag_Me = False
             mainwindows.Windowset_Flag = False
             mainwindows.Timer_ReadBack.Stop()

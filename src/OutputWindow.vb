@@ -63,7 +63,7 @@ Public Class OutputWindow
     ''' The same command is sent on load with byte 4 = 1 and here with byte 4 = 2.
     ''' </summary>
     Private Sub OutputWindow_FormClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
-        mainwindows.Fist_loade_A = False
+        mainwindows.First_load_A = False
         mainwindows.senddata(3) = 0
         mainwindows.senddata(4) = 2
         mainwindows.senddata(5) = 0
@@ -75,7 +75,7 @@ Public Class OutputWindow
     Private Sub OutputWindow_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
         mainwindows.Change_ONOFF_state_A = True
-        mainwindows.Fist_loade_A = True
+        mainwindows.First_load_A = True
         mainwindows.WindowsResize_A = False
         WindowResize_Flag_Me = False
         WindowMove_Flag_Me = False
@@ -217,20 +217,20 @@ Public Class OutputWindow
 
     Private Sub 发送延迟定时器_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles 发送延迟定时器.Tick
         On Error Resume Next
-        Dim cz(9) As String
-        cz(0) = "CV"
-        cz(1) = "CV"
-        cz(2) = "VGA"
-        cz(3) = "DVI"
-        cz(4) = "HDMI1"
-        cz(5) = "HDMI2"
-        cz(6) = "DP1"
-        cz(7) = "DP2"
+        Dim InputName(9) As String
+        InputName(0) = "CV"
+        InputName(1) = "CV"
+        InputName(2) = "VGA"
+        InputName(3) = "DVI"
+        InputName(4) = "HDMI1"
+        InputName(5) = "HDMI2"
+        InputName(6) = "DP1"
+        InputName(7) = "DP2"
 
-        cz(8) = mainwindows.Button3.Text
-        ' CH1_Src indexes this table. cz(9) is never set, so index 9 blanks the label. Under On
-        ' Error Resume Next, an index past 9 leaves the label unchanged.
-        Label3.Text = cz(mainwindows.CH1_Src)
+        InputName(8) = mainwindows.Button3.Text
+        ' CH1_Src indexes this table. InputName(9) is never set, so index 9 blanks the label. Under
+        ' On Error Resume Next, an index past 9 leaves the label unchanged.
+        Label3.Text = InputName(mainwindows.CH1_Src)
 
         ' The request flag is cleared before sending, so one request produces one command. After
         ' FormClosed clears Change_ONOFF_state_A, pending requests are not sent.
@@ -424,7 +424,7 @@ Public Class OutputWindow
             发送延迟定时器.Stop()
             发送延迟定时器.Start()
 
-            mainwindows.Fist_loade_A = True
+            mainwindows.First_load_A = True
             WindowResize_Flag_Me = False
             mainwindows.Windowset_Flag = True
         End If
@@ -437,7 +437,7 @@ Public Class OutputWindow
             发送延迟定时器.Stop()
             发送延迟定时器.Start()
 
-            mainwindows.Fist_loade_A = True
+            mainwindows.First_load_A = True
             WindowResize_Flag_Me = False
             mainwindows.Windowset_Flag = True
         End If
@@ -450,7 +450,7 @@ Public Class OutputWindow
             发送延迟定时器.Stop()
             发送延迟定时器.Start()
 
-            mainwindows.Fist_loade_A = True
+            mainwindows.First_load_A = True
             WindowMove_Flag_Me = False
             mainwindows.Windowset_Flag = True
 
@@ -465,7 +465,7 @@ Public Class OutputWindow
             发送延迟定时器.Stop()
             发送延迟定时器.Start()
 
-            mainwindows.Fist_loade_A = True
+            mainwindows.First_load_A = True
             WindowMove_Flag_Me = False
             mainwindows.Windowset_Flag = True
 
@@ -624,7 +624,7 @@ Public Class OutputWindow
             MyWindows_Ctrl = False
             If (WindowMove_Flag_Me = True) Or (mainwindows.Windowset_Flag = True) Then
                 AutoSize_SendCommand = True
-                mainwindows.Fist_loade_A = True
+                mainwindows.First_load_A = True
                 WindowMove_Flag_Me = False
                 mainwindows.Windowset_Flag = False
                 mainwindows.Timer_ReadBack.Stop()

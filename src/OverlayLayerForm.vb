@@ -47,7 +47,7 @@ Public Class OverlayLayerForm
     ''' Clearing Change_ONOFF_state_C stops the timer sending window settings for this layer.
     ''' </summary>
     Private Sub OverlayLayerForm_FormClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
-        mainwindows.Fist_loade_C = False
+        mainwindows.First_load_C = False
         mainwindows.senddata(3) = 2
         mainwindows.senddata(4) = 2
         mainwindows.senddata(5) = 0
@@ -58,7 +58,7 @@ Public Class OverlayLayerForm
     Private Sub OverlayLayerForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
         mainwindows.Change_ONOFF_state_C = True
-        mainwindows.Fist_loade_C = True
+        mainwindows.First_load_C = True
         mainwindows.WindowsResize_C = False
         Me.WindowResize_Flag_Me = False
         Me.WindowMove_Flag_Me = False
@@ -348,7 +348,7 @@ Public Class OverlayLayerForm
             AutoSize_SendCommand = True                             '窗口大小改变后  发送设置指令标志
             发送延迟定时器.Stop()
             发送延迟定时器.Start()
-            mainwindows.Fist_loade_C = True
+            mainwindows.First_load_C = True
             WindowResize_Flag_Me = False
         End If
     End Sub
@@ -358,7 +358,7 @@ Public Class OverlayLayerForm
             AutoSize_SendCommand = True                             '窗口大小改变后  发送设置指令标志
             发送延迟定时器.Stop()
             发送延迟定时器.Start()
-            mainwindows.Fist_loade_C = True
+            mainwindows.First_load_C = True
             WindowResize_Flag_Me = False
         End If
     End Sub
@@ -368,7 +368,7 @@ Public Class OverlayLayerForm
             AutoSize_SendCommand = True                             '窗口大小改变后  发送设置指令标志
             发送延迟定时器.Stop()
             发送延迟定时器.Start()
-            mainwindows.Fist_loade_C = True
+            mainwindows.First_load_C = True
             WindowMove_Flag_Me = False
         End If
     End Sub
@@ -378,7 +378,7 @@ Public Class OverlayLayerForm
             AutoSize_SendCommand = True                             '窗口大小改变后  发送设置指令标志
             发送延迟定时器.Stop()
             发送延迟定时器.Start()
-            mainwindows.Fist_loade_C = True
+            mainwindows.First_load_C = True
             WindowMove_Flag_Me = False
         End If
     End Sub
@@ -509,7 +509,7 @@ Public Class OverlayLayerForm
             Me.MyWindows_Ctrl = False
             If WindowMove_Flag_Me = True Or (mainwindows.Windowset_Flag = True) Then                        '窗口移动之后允许窗口发送命令
                 AutoSize_SendCommand = True
-                mainwindows.Fist_loade_C = True
+                mainwindows.First_load_C = True
                 WindowMove_Flag_Me = False
                 mainwindows.Windowset_Flag = False
                 mainwindows.Timer_ReadBack.Stop()

@@ -51,7 +51,7 @@ Public Class PipLayerForm
     ''' Clears the loaded and on/off state and sends the counterpart of the command sent in Load.
     ''' </summary>
     Private Sub PipLayerForm_FormClosed(sender As Object, e As EventArgs) Handles Me.FormClosed
-        mainwindows.Fist_loade_D = False
+        mainwindows.First_load_D = False
         mainwindows.senddata(3) = &H3
         mainwindows.senddata(4) = &H2
         mainwindows.senddata(5) = &H0
@@ -68,7 +68,7 @@ Public Class PipLayerForm
 
 
         mainwindows.Change_ONOFF_state_D = 1
-        mainwindows.Fist_loade_D = 1
+        mainwindows.First_load_D = 1
         mainwindows.WindowsResize_D = False
         Me.WindowResize_Flag_Me = False
         Me.WindowMove_Flag_Me = False
@@ -438,7 +438,7 @@ Public Class PipLayerForm
             Me.AutoSize_SendCommand = True
             Me.发送延迟定时器.Stop()
             Me.发送延迟定时器.Start()
-            mainwindows.Fist_loade_D = True
+            mainwindows.First_load_D = True
             Me.WindowResize_Flag_Me = False
 
         End If
@@ -452,7 +452,7 @@ Public Class PipLayerForm
             Me.AutoSize_SendCommand = True
             Me.发送延迟定时器.Stop()
             Me.发送延迟定时器.Start()
-            mainwindows.Fist_loade_D = True
+            mainwindows.First_load_D = True
             Me.WindowResize_Flag_Me = False
 
         End If
@@ -465,7 +465,7 @@ Public Class PipLayerForm
             Me.AutoSize_SendCommand = True
             Me.发送延迟定时器.Stop()
             Me.发送延迟定时器.Start()
-            mainwindows.Fist_loade_D = True
+            mainwindows.First_load_D = True
             Me.WindowMove_Flag_Me = False
 
         End If
@@ -477,7 +477,7 @@ Public Class PipLayerForm
             Me.AutoSize_SendCommand = True
             Me.发送延迟定时器.Stop()
             Me.发送延迟定时器.Start()
-            mainwindows.Fist_loade_D = True
+            mainwindows.First_load_D = True
             Me.WindowMove_Flag_Me = False
         End If
 
@@ -634,7 +634,7 @@ Public Class PipLayerForm
             ' follows the change.
             If Me.WindowMove_Flag_Me = True Or mainwindows.Windowset_Flag = True Then
                 Me.AutoSize_SendCommand = True
-                mainwindows.Fist_loade_D = True
+                mainwindows.First_load_D = True
                 Me.WindowMove_Flag_Me = False
 
                 mainwindows.Windowset_Flag = False

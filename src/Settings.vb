@@ -113,9 +113,9 @@ Public Class Settings
 
     Private Sub ReadBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         mainwindows.ReadBack_Info()
-        mainwindows.Fist_loade_A = True
-        mainwindows.Fist_loade_B = True
-        mainwindows.Fist_loade_C = True
-        mainwindows.Fist_loade_D = True
+        mainwindows.First_load_A = True
+        mainwindows.First_load_B = True
+        mainwindows.First_load_C = True
+        mainwindows.First_load_D = True
     End Sub
 End Class

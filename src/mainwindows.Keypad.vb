@@ -207,36 +207,36 @@ Partial Public Class mainwindows
     ''' </summary>
     Public Sub TCP_Send(length As Byte, Command As Byte)
         'length是数据帧长度
-        Dim senddata As Byte()
+        Dim frame As Byte()
 
         If ClientSocket.Connected = True AndAlso length > 4 Then
-            ReDim senddata(0 To length - 1)
+            ReDim frame(0 To length - 1)
             Dim i As Integer
             Dim sum As Integer
 
             Try
-                senddata(0) = length
-                senddata(1) = &HAB
-                senddata(2) = Command
+                frame(0) = length
+                frame(1) = &HAB
+                frame(2) = Command
 
                 For i = 0 To length - 2
                     ' Payload indexes 3 to length-2 come from the field, which must hold at least
                     ' length-1 elements; with length 8 that is indexes 3 to 6.
                     If i > 2 Then
-                        senddata(i) = Me.senddata(i)
+                        frame(i) = senddata(i)
                     End If
-                    sum += Int(senddata(i))
+                    sum += Int(frame(i))
                 Next
                 sum = sum Mod 256
                 ' A sum of 0 needs checksum 0, since 256 would not fit in a Byte. Example: bytes
                 ' summing to 499 leave 243, so the checksum is 13 and the total of 512 is 0 mod
                 ' 256.
                 If sum = 0 Then
-                    senddata(length - 1) = 0
+                    frame(length - 1) = 0
                 Else
-                    senddata(length - 1) = 256 - sum
+                    frame(length - 1) = 256 - sum
                 End If
-                ClientSocket.Send(senddata)
+                ClientSocket.Send(frame)
             Catch ex As Exception
                 ' Only error number 5 posts a notice.
                 If Err.Number = 5 Then
@@ -309,7 +309,7 @@ Receive_Again:
 
     ''' <summary>
     ''' The window-thread side of the receivers: applies a status frame (longer than 20 bytes) to
-    ''' the state fields, repaints, and for each layer asked for (Fist_loade_X) places its window
+    ''' the state fields, repaints, and for each layer asked for (First_load_X) places its window
     ''' when the layer is on or closes it when it is off. Any frame clears ReadBack_En.
     ''' </summary>
     Private Sub Timer_ReadBack_Active_Tick(sender As Object, e As EventArgs) Handles Timer_ReadBack_Active.Tick
@@ -370,21 +370,21 @@ Receive_Again:
             ' The windows are placed with this frame's wall, not the one Timer_Pull saw last.
             Timer_Pull_Tick(Timer_Pull, EventArgs.Empty)
             If MainWindow_WidthRatio > 0 AndAlso MainWindow_HeightRatio > 0 Then
-                If Fist_loade_A Then
+                If First_load_A Then
                     If Change_ONOFF_state_A Then Load_LayerWindows("A") Else If 图层设置.Controls.Contains(OutputWindow) Then OutputWindow.Close()
-                    Fist_loade_A = False
+                    First_load_A = False
                 End If
-                If Fist_loade_B Then
+                If First_load_B Then
                     If Change_ONOFF_state_B Then Load_LayerWindows("B") Else If 图层设置.Controls.Contains(LayerPreviewForm) Then LayerPreviewForm.Close()
-                    Fist_loade_B = False
+                    First_load_B = False
                 End If
-                If Fist_loade_C Then
+                If First_load_C Then
                     If Change_ONOFF_state_C Then Load_LayerWindows("C") Else If 图层设置.Controls.Contains(OverlayLayerForm) Then OverlayLayerForm.Close()
-                    Fist_loade_C = False
+                    First_load_C = False
                 End If
-                If Fist_loade_D Then
+                If First_load_D Then
                     If Change_ONOFF_state_D Then Load_LayerWindows("D") Else If 图层设置.Controls.Contains(PipLayerForm) Then PipLayerForm.Close()
-                    Fist_loade_D = False
+                    First_load_D = False
                 End If
             End If
         End If
@@ -632,19 +632,19 @@ Receive_Again:
         Select Case Change_output_Channel
             Case 0
                 OutputWindow.AutoSize_SendCommand = True
-                Fist_loade_A = True
+                First_load_A = True
                 window = OutputWindow
             Case 1
                 LayerPreviewForm.AutoSize_SendCommand = True
-                Fist_loade_B = True
+                First_load_B = True
                 window = LayerPreviewForm
             Case 2
                 OverlayLayerForm.AutoSize_SendCommand = True
-                Fist_loade_C = True
+                First_load_C = True
                 window = OverlayLayerForm
             Case 3
                 PipLayerForm.AutoSize_SendCommand = True
-                Fist_loade_D = True
+                First_load_D = True
                 window = PipLayerForm
             Case Else
                 Exit Sub

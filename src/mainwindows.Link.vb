@@ -49,7 +49,7 @@ Partial Public Class mainwindows
         Panel5.Height = 图层设置.Height
         Panel5.BringToFront()
 
-        Dim findComFalg As Integer = 0
+        Dim findComFlag As Integer = 0
         Dim i As Integer
         Connect.ComboBox1.Items.Clear()
         ' Only COM1 to COM10 are scanned.
@@ -63,18 +63,18 @@ Partial Public Class mainwindows
             ' the port exists but is held elsewhere, so it is still listed.
             If Err.Number = 5 Then '访问被拒绝，检查端口是否存在
                 Connect.ComboBox1.Items.Add("COM" & i)
-                findComFalg = 1
+                findComFlag = 1
             Else
 
                 If SerialPort1.IsOpen Then
                     Connect.ComboBox1.Items.Add("COM" & i)
-                    findComFalg = 1
+                    findComFlag = 1
                 End If
             End If
             SerialPort1.Close()
         Next
 
-        If findComFalg = 1 Then
+        If findComFlag = 1 Then
             ' comset1 stores a list index, not a port name.
             Connect.ComboBox1.SelectedIndex = GetINI("Comsetting", "comset1", "", ".\default.ini")
         Else
@@ -92,10 +92,10 @@ Partial Public Class mainwindows
         Change_input_flashen = 0
         Change_input_flashflg = 0
 
-        PreSet_warring = 0 '预置提示消息
+        PreSet_warning = 0 '预置提示消息
 
 
-        If findComFalg = 1 Then
+        If findComFlag = 1 Then
             If SerialPort1.IsOpen Then
                 Connect.打开端口.Text = GetINI(Language, "关闭", "N/A", ".\default.ini")
                 Connect.ProgressBar1.Value = 100

@@ -574,24 +574,24 @@ Partial Public Class mainwindows
     '切换模式完成自动复位初始化 XXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXX
     Public Sub LayersReload()
         ' Sets all four layer flags. Timer3_Tick sets the same flags once its timer fires.
-        Fist_loade_A = True
-        Fist_loade_B = True
-        Fist_loade_C = True
-        Fist_loade_D = True
+        First_load_A = True
+        First_load_B = True
+        First_load_C = True
+        First_load_D = True
     End Sub
     Private Sub Timer3_Tick(sender As Object, e As EventArgs) Handles Timer3.Tick
         ' The timer is stopped first so the tick runs only once per Start.
         Timer3.Stop()
-        Fist_loade_A = True
-        Fist_loade_B = True
-        Fist_loade_C = True
-        Fist_loade_D = True
+        First_load_A = True
+        First_load_B = True
+        First_load_C = True
+        First_load_D = True
     End Sub
     'LayerWindows加载位置,大小初始化
-    Public Sub Load_LayerWindows(LayerIndex As String)
+    Public Sub Load_LayerWindows(Layer As String)
         ' Each layer takes eight bytes of data_buf, as left, width, top, height: A uses 25–32, B
-        ' 33–40, C 41–48 and D 49–56. Any other LayerIndex does nothing.
-        Select Case LayerIndex
+        ' 33–40, C 41–48 and D 49–56. Any other Layer does nothing.
+        Select Case Layer
             Case "A"
                 ' Each value is two bytes, high byte first. For example, bytes 7 and 128 give
                 ' 7*256+128 = 1920, and with MainWindow_WidthRatio 2 that becomes 960 pixels. CInt

@@ -75,10 +75,10 @@ Partial Public Class mainwindows
     ''' after it is closed, so a reconnect needs a new instance assigned here first.
     ''' </summary>
     Public ClientSocket As System.Net.Sockets.Socket = New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
-    Public Fist_loade_A As Boolean = True
-    Public Fist_loade_B As Boolean = True
-    Public Fist_loade_C As Boolean = True
-    Public Fist_loade_D As Boolean = True
+    Public First_load_A As Boolean = True
+    Public First_load_B As Boolean = True
+    Public First_load_C As Boolean = True
+    Public First_load_D As Boolean = True
 
     Public MachineAcked As Boolean
     Public PresetSuccess_Flag As Boolean
@@ -199,7 +199,7 @@ Partial Public Class mainwindows
     Public SoundInput As Byte
     Public SoundInput_old As Byte
     Public Device_Id As Byte
-    Public PreSet_warring As Byte
+    Public PreSet_warning As Byte
 
 
     Public splice_1_TRUEwidth As Integer

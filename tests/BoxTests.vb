@@ -51,7 +51,7 @@ Public Class BoxTests
         ReadBack()
         Assert.Equal(1, box.State(90))
         Assert.Equal(Color.LightGreen, Main.Button18.BackColor)
-        Assert.False(Main.Fist_loade_B)
+        Assert.False(Main.First_load_B)
         Assert.Same(Main.图层设置, MyProject.Forms.LayerPreviewForm.Parent)
 
         Click(Main.Button19)
@@ -215,12 +215,12 @@ Public Class BoxTests
         Assert.Equal(94, Main.data_buf(0))
         Assert.NotSame(indicator, Main.PictureBox10.Image)
 
-        Main.Fist_loade_C = False
+        Main.First_load_C = False
         Main.data_buf(0) = 0
         Click(Main.PictureBox10)
         Threading.Thread.Sleep(300)
         Assert.Equal(94, Main.data_buf(0))
-        Assert.True(Main.Fist_loade_C)
+        Assert.True(Main.First_load_C)
     End Sub
 
     <Fact>

@@ -33,10 +33,10 @@ Public Class ConnectTests
             Click(Main.Button13)
             Assert.Equal(New Byte() {8, &HAB, 2, 0, 4, 0, 0, &H47}, ReadFrame(peer))
 
-            Main.Fist_loade_B = False
+            Main.First_load_B = False
             Click(connect.ReadBack)
             Assert.Equal(New Byte() {8, &HAB, &HA, 0, 0, 0, 0, &H43}, ReadFrame(peer))
-            Assert.True(Main.Fist_loade_B)
+            Assert.True(Main.First_load_B)
 
             Click(connect.打开端口)
             Assert.False(Main.ClientSocket.Connected)

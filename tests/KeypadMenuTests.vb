@@ -75,9 +75,9 @@ Public Class KeypadMenuTests
         ReadBack()
         Assert.Equal(3, CInt(box.State(6)))
 
-        Main.Fist_loade_B = False
+        Main.First_load_B = False
         Answer(DialogResult.Yes, Sub() Click(Main.复位))
-        Assert.True(Main.Fist_loade_B)
+        Assert.True(Main.First_load_B)
         ReadBack()
         Assert.Equal(4, CInt(box.State(6)))
     End Sub
@@ -129,7 +129,7 @@ Public Class KeypadMenuTests
         Raise(Main.Panel3, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 200, 40, 0))
         Dim c As OverlayLayerForm = MyProject.Forms.OverlayLayerForm
         Assert.Equal(New Rectangle(100, 50, 100, Main.Panel1.Height - 50), c.Bounds)
-        Assert.True(c.AutoSize_SendCommand AndAlso Main.Fist_loade_C)
+        Assert.True(c.AutoSize_SendCommand AndAlso Main.First_load_C)
         ' The window's Load, which turns its layer on, runs only in a shown main window.
         Main.Change_ONOFF_state_C = True
         Raise(c.发送延迟定时器, "OnTick")

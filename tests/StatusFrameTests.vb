@@ -15,7 +15,7 @@ Public Class StatusFrameTests
 
     <Fact>
     Public Sub Each_field_lands_in_its_place_and_a_short_frame_is_ignored()
-        Main.Fist_loade_A = False : Main.Fist_loade_B = False : Main.Fist_loade_C = False : Main.Fist_loade_D = False
+        Main.First_load_A = False : Main.First_load_B = False : Main.First_load_C = False : Main.First_load_D = False
         Main.Brightness = 0
         Receive(New Byte() {3, &HC, &HF1})
         Assert.Equal(0, Main.Brightness)
@@ -54,27 +54,27 @@ Public Class StatusFrameTests
         frame(89) = 1 : frame(91) = 1
 
         Main.MainWindow_WidthRatio = 0
-        Main.Fist_loade_A = True
+        Main.First_load_A = True
         Receive(frame)
-        Assert.True(Main.Fist_loade_A)
+        Assert.True(Main.First_load_A)
         Assert.Empty(Main.图层设置.Controls.OfType(Of Form)())
 
         Main.MainWindow_WidthRatio = 2 : Main.MainWindow_HeightRatio = 2
-        Main.Fist_loade_C = False
+        Main.First_load_C = False
         Receive(frame)
-        Assert.False(Main.Fist_loade_A)
+        Assert.False(Main.First_load_A)
         Dim a As OutputWindow = MyProject.Forms.OutputWindow
         Assert.Equal(New Rectangle(50, 25, 400, 200), a.Bounds)
         Assert.Equal({"OutputWindow"}, Main.图层设置.Controls.OfType(Of Form)().Select(Function(f) f.Name))
 
         frame(89) = 0
-        Main.Fist_loade_A = True
+        Main.First_load_A = True
         Receive(frame)
         Assert.True(a.IsDisposed)
         Assert.Empty(Main.图层设置.Controls.OfType(Of Form)())
 
         frame(89) = 1
-        Main.Fist_loade_A = True
+        Main.First_load_A = True
         Receive(frame)
         Assert.NotSame(a, MyProject.Forms.OutputWindow)
         Assert.Same(Main.图层设置, MyProject.Forms.OutputWindow.Parent)
@@ -95,7 +95,7 @@ Public Class StatusFrameTests
         Next
         frame(27) = 7 : frame(28) = 128 : frame(31) = 16 : frame(32) = 224
         frame(89) = 1
-        Main.Fist_loade_A = True
+        Main.First_load_A = True
         Receive(frame)
         Assert.Equal(Main.Panel1.Height * 1920 \ 4320, Main.Panel1.Width, 1.0)
         Assert.Equal(New Rectangle(0, 0, Main.Panel1.Width, Main.Panel1.Height), MyProject.Forms.OutputWindow.Bounds)
