@@ -104,8 +104,8 @@ Public Class LayerPreviewForm
          ' which is a rounding gap. Example with ratio 3: device 1920 and form 640 gives 1920 -
          ' 1920 = 0, so 1920 is kept. A drag to 500 gives 1920 - 1500 = 420, which is reset to 0,
          ' so 1500 is sent.
-         My_WidthOffset = CType(mainwindows.data_buf(35) * 256 + mainwindows.data_buf(36) - Me.Width * mainwindows.MainWindow_WidthRatio, Integer)
-            My_heightOffset = CType(mainwindows.data_buf(39) * 256 + mainwindows.data_buf(40) - Me.Height * mainwindows.MainWindow_HeightRatio, Integer)
+         My_WidthOffset = mainwindows.data_buf(35) * 256 + mainwindows.data_buf(36) - Me.Width * mainwindows.MainWindow_WidthRatio
+            My_heightOffset = mainwindows.data_buf(39) * 256 + mainwindows.data_buf(40) - Me.Height * mainwindows.MainWindow_HeightRatio
             If Math.Abs(My_WidthOffset) > mainwindows.MainWindow_WidthRatio Then
                 My_WidthOffset = 0
             End If
@@ -165,8 +165,8 @@ Public Class LayerPreviewForm
          ' Same rule as the size offsets, using data_buf 33/34 for Hstart and 37/38 for Vstart. A
          ' one-step rounding gap from the device value survives the move, while a real move is
          ' taken as Left or Top times the ratio.
-         My_HstartOffset = CType(mainwindows.data_buf(33) * 256 + mainwindows.data_buf(34) - Me.Left * mainwindows.MainWindow_WidthRatio, Integer)
-            My_VstartOffset = CType(mainwindows.data_buf(37) * 256 + mainwindows.data_buf(38) - Me.Top * mainwindows.MainWindow_HeightRatio, Integer)
+         My_HstartOffset = mainwindows.data_buf(33) * 256 + mainwindows.data_buf(34) - Me.Left * mainwindows.MainWindow_WidthRatio
+            My_VstartOffset = mainwindows.data_buf(37) * 256 + mainwindows.data_buf(38) - Me.Top * mainwindows.MainWindow_HeightRatio
             If Math.Abs(My_HstartOffset) > mainwindows.MainWindow_WidthRatio Then
                 My_HstartOffset = 0
             End If
@@ -175,8 +175,8 @@ Public Class LayerPreviewForm
             End If
             LayerB_True_Hstart = Math.Round(Me.Left * mainwindows.MainWindow_WidthRatio + My_HstartOffset)
             LayerB_True_Vstart = Math.Round(Me.Top * mainwindows.MainWindow_HeightRatio + My_VstartOffset)
-            NumericUpDown_HS_B.Value = CType(LayerB_True_Hstart, Integer)
-            NumericUpDown_VS_B.Value = CType(LayerB_True_Vstart, Integer)
+            NumericUpDown_HS_B.Value = LayerB_True_Hstart
+            NumericUpDown_VS_B.Value = LayerB_True_Vstart
 
         End If
     End Sub
@@ -205,15 +205,15 @@ Public Class LayerPreviewForm
             ' Each value goes out as two bytes, high byte first: Hstart 1920 gives 1920 \ 256 = 7
             ' and 1920 Mod 256 = 128. Values must stay within 0 to 65535, or the Byte conversion
             ' fails and Resume Next skips that byte.
-            mainwindows.senddata(4) = CType((LayerB_True_Hstart \ &H100), Byte)
-            mainwindows.senddata(5) = CType((LayerB_True_Hstart Mod &H100), Byte)
-            mainwindows.senddata(6) = CType((LayerB_True_Vstart \ &H100), Byte)
-            mainwindows.senddata(7) = CType((LayerB_True_Vstart Mod &H100), Byte)
+            mainwindows.senddata(4) = LayerB_True_Hstart \ &H100
+            mainwindows.senddata(5) = LayerB_True_Hstart Mod &H100
+            mainwindows.senddata(6) = LayerB_True_Vstart \ &H100
+            mainwindows.senddata(7) = LayerB_True_Vstart Mod &H100
 
-            mainwindows.senddata(8) = CType((LayerB_True_Width \ &H100), Byte)
-            mainwindows.senddata(9) = CType((LayerB_True_Width Mod &H100), Byte)
-            mainwindows.senddata(10) = CType((LayerB_True_height \ &H100), Byte)
-            mainwindows.senddata(11) = CType((LayerB_True_height Mod &H100), Byte)
+            mainwindows.senddata(8) = LayerB_True_Width \ &H100
+            mainwindows.senddata(9) = LayerB_True_Width Mod &H100
+            mainwindows.senddata(10) = LayerB_True_height \ &H100
+            mainwindows.senddata(11) = LayerB_True_height Mod &H100
 
             mainwindows.Sendcommand(13, 4)
         End If
@@ -529,22 +529,22 @@ Public Class LayerPreviewForm
          ' WindowsMoveOld is the grab point in Panel4 coordinates. Panel4 moves with the form, so
          ' point2 minus the grab point is the drift since the last move and never needs updating.
          ' The result is clamped inside mainwindows.Panel1.
-         If Me.Left + (CType((point2.X - WindowsMoveOld_X), Integer)) < 0 Then
+         If Me.Left + (point2.X - WindowsMoveOld_X) < 0 Then
             Me.Left = 0
 
-         ElseIf Me.Left + (CType((point2.X - WindowsMoveOld_X), Integer)) + Me.Width > mainwindows.Panel1.Width Then
+         ElseIf Me.Left + (point2.X - WindowsMoveOld_X) + Me.Width > mainwindows.Panel1.Width Then
             Me.Left = mainwindows.Panel1.Width - Me.Width
          Else
-            Me.Left = Me.Left + (CType((point2.X - WindowsMoveOld_X), Integer))
+            Me.Left = Me.Left + (point2.X - WindowsMoveOld_X)
          End If
 
-         If Me.Top + (CType((point2.Y - WindowsMoveOld_Y), Integer)) < 0 Then
+         If Me.Top + (point2.Y - WindowsMoveOld_Y) < 0 Then
                 Me.Top = 0
 
-            ElseIf Me.Top + (CType((point2.Y - WindowsMoveOld_Y), Integer)) + Me.Height > mainwindows.Panel1.Height Then
+            ElseIf Me.Top + (point2.Y - WindowsMoveOld_Y) + Me.Height > mainwindows.Panel1.Height Then
                 Me.Top = mainwindows.Panel1.Height - Me.Height
             Else
-                Me.Top = Me.Top + CType((point2.Y - WindowsMoveOld_Y), Integer)
+                Me.Top = Me.Top + (point2.Y - WindowsMoveOld_Y)
             End If
          WindowMove_Flag_Me = True
       End If

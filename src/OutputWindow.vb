@@ -131,8 +131,8 @@ Public Class OutputWindow
                 My_heightOffset = 0
             End If
 
-            LayerA_True_Width = Math.Round(CDbl(Me.Width * mainwindows.MainWindow_WidthRatio + My_WidthOffset))
-            LayerA_True_height = Math.Round(CDbl(Me.Height * mainwindows.MainWindow_HeightRatio + My_heightOffset))
+            LayerA_True_Width = Math.Round(Me.Width * mainwindows.MainWindow_WidthRatio + My_WidthOffset)
+            LayerA_True_height = Math.Round(Me.Height * mainwindows.MainWindow_HeightRatio + My_heightOffset)
             NumericUpDown_Width_A.Value = LayerA_True_Width
             NumericUpDown_Height_A.Value = LayerA_True_height
 
@@ -203,8 +203,8 @@ Public Class OutputWindow
                 My_VstartOffset = 0
             End If
 
-            LayerA_True_Hstart = Math.Round(CDbl(Me.Left * mainwindows.MainWindow_WidthRatio + My_HstartOffset))
-            LayerA_True_Vstart = Math.Round(CDbl(Me.Top * mainwindows.MainWindow_HeightRatio + My_VstartOffset))
+            LayerA_True_Hstart = Math.Round(Me.Left * mainwindows.MainWindow_WidthRatio + My_HstartOffset)
+            LayerA_True_Vstart = Math.Round(Me.Top * mainwindows.MainWindow_HeightRatio + My_VstartOffset)
 
             NumericUpDown_HS_A.Value = LayerA_True_Hstart
             NumericUpDown_VS_A.Value = LayerA_True_Vstart

@@ -508,7 +508,6 @@ Public Class PipLayerForm
     Private Sub PictureBox1_MouseMove(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left And Me.MyWindows_Ctrl = True Then
             Dim point1 As System.Drawing.Point
-            point1 = New System.Drawing.Point
 
             point1 = PictureBox1.PointToClient(Cursor.Position)
 
@@ -536,7 +535,6 @@ Public Class PipLayerForm
     Private Sub Panel3_MouseMove(sender As Object, e As MouseEventArgs) Handles Panel3.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left And Me.MyWindows_Ctrl = True Then
             Dim point1 As System.Drawing.Point
-            point1 = New System.Drawing.Point
 
             ' Point1 is measured against PictureBox1 for this grip as well.
             point1 = PictureBox1.PointToClient(Cursor.Position)
@@ -553,7 +551,6 @@ Public Class PipLayerForm
     Private Sub Panel2_MouseMove(sender As Object, e As MouseEventArgs) Handles Panel2.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left And Me.MyWindows_Ctrl = True Then
             Dim point1 As System.Drawing.Point
-            point1 = New System.Drawing.Point
 
             point1 = PictureBox1.PointToClient(Cursor.Position)
 
@@ -595,7 +592,6 @@ Public Class PipLayerForm
     Private Sub Panel4_MouseMove(sender As Object, e As MouseEventArgs) Handles Panel4.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left And Me.MyWindows_Ctrl = True Then
             Dim point1 As System.Drawing.Point
-            point1 = New System.Drawing.Point
 
             point1 = Me.Panel4.PointToClient(Cursor.Position)
 

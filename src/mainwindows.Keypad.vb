@@ -16,9 +16,7 @@ Partial Public Class mainwindows
             senddata(6) = 0
             Sendcommand(8, 2)
         Else
-            Dim messagevb As String
-            messagevb = GetINI(Language, "BLACK模式，请按BLACK键退出BLACK模式", "N/A", ".\default.ini")
-            MsgBox(messagevb)
+            MsgBox(GetINI(Language, "BLACK模式，请按BLACK键退出BLACK模式", "N/A", ".\default.ini"))
         End If
     End Sub
 
@@ -31,9 +29,7 @@ Partial Public Class mainwindows
             senddata(6) = 0
             Sendcommand(8, 2)
         Else
-            Dim messagevb As String
-            messagevb = GetINI(Language, "BLACK模式，请按BLACK键退出BLACK模式", "N/A", ".\default.ini")
-            MsgBox(messagevb)
+            MsgBox(GetINI(Language, "BLACK模式，请按BLACK键退出BLACK模式", "N/A", ".\default.ini"))
         End If
     End Sub
 
@@ -46,9 +42,7 @@ Partial Public Class mainwindows
             senddata(6) = 0
             Sendcommand(8, 2)
         Else
-            Dim messagevb As String
-            messagevb = GetINI(Language, "BLACK模式，请按BLACK键退出BLACK模式", "N/A", ".\default.ini")
-            MsgBox(messagevb)
+            MsgBox(GetINI(Language, "BLACK模式，请按BLACK键退出BLACK模式", "N/A", ".\default.ini"))
         End If
     End Sub
 
@@ -225,7 +219,7 @@ Partial Public Class mainwindows
                     If i > 2 Then
                         frame(i) = senddata(i)
                     End If
-                    sum += Int(frame(i))
+                    sum += frame(i)
                 Next
                 sum = sum Mod 256
                 ' A sum of 0 needs checksum 0, since 256 would not fit in a Byte. Example: bytes
@@ -259,7 +253,6 @@ Receive_Again:
         If ClientSocket.Connected Then
             If ClientSocket.Available > 0 Then
                 ClientSocket.Receive(data_buf)
-                Dim str As String = BitConverter.ToString(data_buf)
                 ' A failed read (the link closed or reset) leaves the old buffer, which is no reply.
                 If Err.Number = 0 Then
                     ReadBack_En = True

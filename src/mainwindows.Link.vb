@@ -203,7 +203,6 @@ Partial Public Class mainwindows
 
         Dim recIndex As Integer
         Dim readNum As Integer  '记录读取数据的缓冲长度
-        Dim dataEndIndex As Integer '记录错误匹配存储数据的长度
 
         If SerialPort1.BytesToRead < Recdata_buf.Length Then
             readNum = SerialPort1.BytesToRead
@@ -284,7 +283,7 @@ Partial Public Class mainwindows
         ' senddata(3) to senddata(length-2) first. Example: length 4, command &H10 gives 4+171+16
         ' = 191, so the checksum byte is 65.
         For i = 0 To length - 2
-            checkSum = checkSum + Int(senddata(i))
+            checkSum = checkSum + senddata(i)
         Next
         checkSum = checkSum Mod 256
         ' 256 would not fit in a Byte, so a zero sum is sent as 0.
